@@ -1,0 +1,10 @@
+using System.Collections;
+
+namespace Barcodes.Strings {
+	/// <summary>
+	/// Untyped ArrayList. cap only sets the starting capacity; the list still grows past it.
+	/// </summary>
+	internal class ModuleList : ArrayList {
+		public ModuleList(int cap) : base(cap) { }
+	}
+}

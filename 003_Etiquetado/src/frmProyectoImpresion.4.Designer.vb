@@ -1,0 +1,4 @@
+Partial Class frmProyectoImpresion
+    Inherits System.Windows.Forms.Form
+
+End Class
