@@ -12,4 +12,8 @@ Module Module1
     ''' </summary>
     Public Aplicacion As VarApli
 
+    Sub Main(ByVal args() As String)
+        Application.Run(CType(Activator.CreateInstance(Type.GetType("Etiquetado." & If(args.Length > 0, args(0), "frmProyectoImpresion"), True)), Form))
+    End Sub
+
 End Module

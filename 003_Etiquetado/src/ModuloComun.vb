@@ -7,6 +7,11 @@ Module ModuloComun
     Private TablaActual As New DataSet
     Private bBuscandoCombo As Boolean
     Private bFormateandoControl As Boolean
+    Public Const vbKeyBack As Integer = 8
+    Public Const vbKeyReturn As Integer = 13
+    Public Enum TextBoxFormat
+        Uppercase = 0
+    End Enum
     Public Function Hexadec(ByVal Hexadecimal As String) As Long
         Dim Cadena, NumHexadec As Long
         Dim NumBinario As String

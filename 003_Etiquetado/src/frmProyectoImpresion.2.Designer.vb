@@ -1524,16 +1524,16 @@ Partial Class frmProyectoImpresion
         '
         'DataMatrix
         '
-        Me.DataMatrix.AlignH = Barcodes.DataMatrix.HorizontalAlignment.Far
-        Me.DataMatrix.AlignV = Barcodes.DataMatrix.VerticalAlignment.Far
+        Me.DataMatrix.AlignH = Barcodes.DataMatrix.HorizontalAlignment.hRight
+        Me.DataMatrix.AlignV = Barcodes.DataMatrix.VerticalAlignment.vBottom
         Me.DataMatrix.DataToEncode = "1234567"
         Me.DataMatrix.EncodingMode = Barcodes.DataMatrix.EncodingModes.ASCII
         Me.DataMatrix.FreezeEncode = False
         Me.DataMatrix.JPEGQuality = 100
         Me.DataMatrix.Location = New System.Drawing.Point(307, 0)
         Me.DataMatrix.Name = "DataMatrix"
-        Me.DataMatrix.Orientation = Barcodes.DataMatrix.Orientations.Portrait
-        Me.DataMatrix.PreferredFormat = Barcodes.DataMatrix.PreferredFormats.Free
+        Me.DataMatrix.Orientation = Barcodes.DataMatrix.Orientations.Degrees0
+        Me.DataMatrix.PreferredFormat = Barcodes.DataMatrix.PreferredFormats.fAuto
         Me.DataMatrix.QuietZone = True
         Me.DataMatrix.QuietZoneSize = 1
         Me.DataMatrix.Size = New System.Drawing.Size(601, 601)
@@ -1547,14 +1547,14 @@ Partial Class frmProyectoImpresion
         '
         'PdF417
         '
-        Me.PdF417.AlignH = Barcodes.PDF417.HorizontalAlignment.Far
-        Me.PdF417.AlignV = Barcodes.PDF417.VerticalAlignment.Far
-        Me.PdF417.CompactionMode = Barcodes.PDF417.CompactionModes.Binary
+        Me.PdF417.AlignH = Barcodes.PDF417.HorizontalAlignment.hRight
+        Me.PdF417.AlignV = Barcodes.PDF417.VerticalAlignment.vBottom
+        Me.PdF417.CompactionMode = Barcodes.PDF417.CompactionModes.cmByte
         Me.PdF417.CompactPDF = False
         Me.PdF417.DataColumns = 6
         Me.PdF417.DataRows = 0
         Me.PdF417.DataToEncode = resources.GetString("PdF417.DataToEncode")
-        Me.PdF417.ErrorCorrectionLevel = Barcodes.PDF417.ErrorCorrectionLevels.Level0
+        Me.PdF417.ErrorCorrectionLevel = Barcodes.PDF417.ErrorCorrectionLevels.ecl_0
         Me.PdF417.FreezeEncode = False
         Me.PdF417.JPEGQuality = 100
         Me.PdF417.Location = New System.Drawing.Point(206, 42)
@@ -1569,7 +1569,7 @@ Partial Class frmProyectoImpresion
         Me.PdF417.MacroPDFSender = ""
         Me.PdF417.MacroPDFTimeStamp = ""
         Me.PdF417.Name = "PdF417"
-        Me.PdF417.Orientation = Barcodes.PDF417.Orientations.Portrait
+        Me.PdF417.Orientation = Barcodes.PDF417.Orientations.g0
         Me.PdF417.QuietZone = True
         Me.PdF417.Size = New System.Drawing.Size(600, 600)
         Me.PdF417.TabIndex = 39

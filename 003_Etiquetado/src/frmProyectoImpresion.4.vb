@@ -9,7 +9,7 @@ Partial Public Class frmProyectoImpresion
         ' Replaces the working package set each time, so pending counts from an earlier run are
         ' not carried over.
         Aplicacion.dsTiposBultos = New dsTiposBultosPalet()
-        Dim f As New dlgAñadirPalets
+        Dim f As New dlgAñadirBultos
         f.Owner = Me
 
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -18,7 +18,7 @@ Partial Public Class frmProyectoImpresion
         End If
     End Sub
 
-    Private Sub AñadirPalets(ByRef dialogo As dlgAñadirPalets)
+    Private Sub AñadirPalets(ByRef dialogo As dlgAñadirBultos)
         Dim UltimoNpalet As Integer, vlContadorPalet As Integer, dt As DataTable, dv As DataView
 
         ' New pallets continue after the highest existing NPalet. Example: with pallets 1 to 4
@@ -33,7 +33,7 @@ Partial Public Class frmProyectoImpresion
         Do While ArticulosBultosPendientes()
 
             ' CInt throws if the pallet count typed in the dialog is not numeric.
-            If dialogo.opCrearPalets.Checked = True AndAlso vlContadorPalet >= CInt(dialogo.txtCrearPalets.Text) Then
+            If dialogo.opCrearBultos.Checked = True AndAlso vlContadorPalet >= CInt(dialogo.txtCrearBultos.Text) Then
                 Exit Do
             End If
 

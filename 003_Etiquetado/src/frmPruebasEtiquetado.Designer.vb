@@ -115,16 +115,16 @@ Partial Class frmPruebasEtiquetado
         '
         'DataMatrix
         '
-        Me.DataMatrix.AlignH = Barcodes.DataMatrix.HorizontalAlignment.Center
-        Me.DataMatrix.AlignV = Barcodes.DataMatrix.VerticalAlignment.Center
+        Me.DataMatrix.AlignH = Barcodes.DataMatrix.HorizontalAlignment.hCenter
+        Me.DataMatrix.AlignV = Barcodes.DataMatrix.VerticalAlignment.vCenter
         Me.DataMatrix.DataToEncode = "1234567"
         Me.DataMatrix.EncodingMode = Barcodes.DataMatrix.EncodingModes.ASCII
         Me.DataMatrix.FreezeEncode = False
         Me.DataMatrix.JPEGQuality = 100
         Me.DataMatrix.Location = New System.Drawing.Point(733, 97)
         Me.DataMatrix.Name = "DataMatrix"
-        Me.DataMatrix.Orientation = Barcodes.DataMatrix.Orientations.Rotate0
-        Me.DataMatrix.PreferredFormat = Barcodes.DataMatrix.PreferredFormats.Encoder_Determined
+        Me.DataMatrix.Orientation = Barcodes.DataMatrix.Orientations.Degrees0
+        Me.DataMatrix.PreferredFormat = Barcodes.DataMatrix.PreferredFormats.fAuto
         Me.DataMatrix.QuietZone = True
         Me.DataMatrix.QuietZoneSize = 1
         Me.DataMatrix.Size = New System.Drawing.Size(315, 332)
@@ -147,14 +147,14 @@ Partial Class frmPruebasEtiquetado
         '
         'PdF417
         '
-        Me.PdF417.AlignH = Barcodes.PDF417.HorizontalAlignment.Center
-        Me.PdF417.AlignV = Barcodes.PDF417.VerticalAlignment.Center
-        Me.PdF417.CompactionMode = Barcodes.PDF417.CompactionModes.ASCII
+        Me.PdF417.AlignH = Barcodes.PDF417.HorizontalAlignment.hCenter
+        Me.PdF417.AlignV = Barcodes.PDF417.VerticalAlignment.vCenter
+        Me.PdF417.CompactionMode = Barcodes.PDF417.CompactionModes.cmText
         Me.PdF417.CompactPDF = False
         Me.PdF417.DataColumns = 6
         Me.PdF417.DataRows = 0
         Me.PdF417.DataToEncode = "0123456789"
-        Me.PdF417.ErrorCorrectionLevel = Barcodes.PDF417.ErrorCorrectionLevels.EClevel1
+        Me.PdF417.ErrorCorrectionLevel = Barcodes.PDF417.ErrorCorrectionLevels.ecl_1
         Me.PdF417.FreezeEncode = False
         Me.PdF417.JPEGQuality = 100
         Me.PdF417.Location = New System.Drawing.Point(516, 54)
@@ -169,7 +169,7 @@ Partial Class frmPruebasEtiquetado
         Me.PdF417.MacroPDFSender = ""
         Me.PdF417.MacroPDFTimeStamp = ""
         Me.PdF417.Name = "PdF417"
-        Me.PdF417.Orientation = Barcodes.PDF417.Orientations.Rotate0
+        Me.PdF417.Orientation = Barcodes.PDF417.Orientations.g0
         Me.PdF417.QuietZone = True
         Me.PdF417.Size = New System.Drawing.Size(600, 600)
         Me.PdF417.TabIndex = 38

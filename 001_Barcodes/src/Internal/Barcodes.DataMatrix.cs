@@ -33,7 +33,7 @@ namespace Barcodes.Internal
         public Int16 Columns;
         public Int32 [] Modules;
         
-        internal class RowHandle
+        internal partial class RowHandle
         {
             private Int32 b_number;
             private ModuleMatrix pl;
@@ -142,7 +142,7 @@ namespace Barcodes.Internal
             new SymbolSpec(Barcodes.DataMatrix.PreferredFormats.Size12x36,  12,     36,     10,             32,             22,         18,			10,			16,			1 ),
             new SymbolSpec(Barcodes.DataMatrix.PreferredFormats.Size16x36,  16,     36,     14,             32,             32,         24,			14,			16,			1 ),
             new SymbolSpec(Barcodes.DataMatrix.PreferredFormats.Size16x48,  16,     48,     14,             44,             49,         28,			14,			22,			1 ),
-            new SymbolSpec(Barcodes.DataMatrix.PreferredFormats.None,       0,      0,      0,              0,              0,          0,			0,			0,			0 )
+            new SymbolSpec(Barcodes.DataMatrix.PreferredFormats.fAuto,       0,      0,      0,              0,              0,          0,			0,			0,			0 )
 
             };
     }

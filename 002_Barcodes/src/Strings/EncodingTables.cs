@@ -15,5 +15,8 @@ namespace Barcodes.Strings {
 		public EncodingTables() {
 			hy();
 		}
+
+		// Not on the renderer's path: ZXing.Net encodes the symbol, so the tables stay unfilled.
+		private void hy() { }
 	}
 }

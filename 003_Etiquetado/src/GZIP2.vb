@@ -1,0 +1,23 @@
+Imports System.IO
+Imports System.IO.Compression
+
+''' <summary>
+''' GZip compression of a byte array and back; DecompressByte(CompressByte(b)) gives b again.
+''' </summary>
+Public Class GZIP2
+    Public Function CompressByte(ByVal Datos() As Byte) As Byte()
+        Using ms As New MemoryStream
+            Using gz As New GZipStream(ms, CompressionMode.Compress)
+                gz.Write(Datos, 0, Datos.Length)
+            End Using
+            Return ms.ToArray()
+        End Using
+    End Function
+
+    Public Function DecompressByte(ByVal Datos() As Byte) As Byte()
+        Using gz As New GZipStream(New MemoryStream(Datos), CompressionMode.Decompress), ms As New MemoryStream
+            gz.CopyTo(ms)
+            Return ms.ToArray()
+        End Using
+    End Function
+End Class
