@@ -36,6 +36,26 @@ public class PDF417ControlTests
 		return new PDF417Reader().decode(bitmap, hints);
 	}
 
+	// The reader finds turned symbols too, so the turn is checked apart: upright, the start
+	// pattern's 8-module bar runs down the symbol's whole left edge and a space follows it.
+	static void AssertUpright(Bitmap bmp)
+	{
+		int black = Color.Black.ToArgb(), left = bmp.Width, top = bmp.Height, bottom = 0;
+		for (int y = 0; y < bmp.Height; y++)
+			for (int x = 0; x < bmp.Width; x++)
+				if (bmp.GetPixel(x, y).ToArgb() == black)
+				{
+					left = Math.Min(left, x); top = Math.Min(top, y); bottom = Math.Max(bottom, y);
+				}
+		int bar = 0;
+		while (bmp.GetPixel(left + bar, (top + bottom) / 2).ToArgb() == black)
+			bar++;
+		for (int y = top; y <= bottom; y++)
+			Assert.Equal(black, bmp.GetPixel(left + bar - 1, y).ToArgb());
+		Assert.Equal(0, bar % 8);
+		Assert.NotEqual(black, bmp.GetPixel(left + bar + bar / 8 - 1, (top + bottom) / 2).ToArgb());
+	}
+
 	static string Latin1(string hexData)
 	{
 		var sb = new StringBuilder();
@@ -70,6 +90,7 @@ public class PDF417ControlTests
 		{
 			bmp.RotateFlip(o == Orientations.g90 ? RotateFlipType.Rotate270FlipNone : o == Orientations.g180 ? RotateFlipType.Rotate180FlipNone :
 				o == Orientations.g270 ? RotateFlipType.Rotate90FlipNone : RotateFlipType.RotateNoneFlipNone);
+			AssertUpright(bmp);
 			Assert.Equal(Latin1(data), Decode(bmp).Text);
 		}
 	}
@@ -156,7 +177,8 @@ public class PDF417ControlTests
 		yield return new object[] { (Action<PDF417Control>)(c => { c.DataColumns = 30; c.DataRows = 40; }), ErrorCodes.EC_REDUCEROWSCOUNT };
 		yield return new object[] { (Action<PDF417Control>)(c => { c.DataToEncode = big; c.DataColumns = 2; c.DataRows = 10; }), ErrorCodes.EC_CANTENCODEINTHISRC };
 		yield return new object[] { (Action<PDF417Control>)(c => { c.DataToEncode = big; c.DataColumns = 0; c.DataRows = 3; }), ErrorCodes.EC_CANTENCODEINTHISRC };
-		yield return new object[] { (Action<PDF417Control>)(c => { c.DataToEncode = "~xFF"; c.CompactionMode = CompactionModes.cmByte; c.DataColumns = 0; c.DataRows = 3; }), ErrorCodes.EC_OK };
+		// No column count gives exactly 10 rows for this data: the fewest columns that hold it are padded.
+		yield return new object[] { (Action<PDF417Control>)(c => c.DataRows = 10), ErrorCodes.EC_OK };
 		yield return new object[] { (Action<PDF417Control>)(c => { c.CompactionMode = CompactionModes.cmByte; c.DataToEncode = new string('x', 1200); }), ErrorCodes.EC_DATATOLARGE };
 		yield return new object[] { (Action<PDF417Control>)(c => c.DataToEncode = ""), ErrorCodes.EC_INVALIDDATATOENCODE };
 		yield return new object[] { (Action<PDF417Control>)(c => c.DataToEncode = "\u20ac"), ErrorCodes.EC_INVALIDDATATOENCODE };
@@ -169,7 +191,7 @@ public class PDF417ControlTests
 
 	[Theory]
 	[MemberData(nameof(Errors))]
-	public void SettingsThatCannotMakeASymbolGiveTheirErrorCode(Action<PDF417Control> set, ErrorCodes expected)
+	public void SettingsGiveTheirErrorCodeAndFailuresPaintOnlyTheBackground(Action<PDF417Control> set, ErrorCodes expected)
 	{
 		var c = Control("PDF417");
 		set(c);
@@ -178,11 +200,13 @@ public class PDF417ControlTests
 		Assert.NotEqual("Unknown error.", c.GetErrorMessage(expected));
 		if (expected != ErrorCodes.EC_OK)
 			using (var bmp = Paint(c))
-				Assert.Equal(Color.White.ToArgb(), bmp.GetPixel(300, 300).ToArgb());
+				for (int y = 0; y < 600; y += 3)
+					for (int x = 0; x < 600; x += 3)
+						Assert.Equal(Color.White.ToArgb(), bmp.GetPixel(x, y).ToArgb());
 	}
 
 	[Fact]
-	public void SizePlacementAndFreezeFollowTheSettings()
+	public void SizePlacementTransparencyAndFreezeFollowTheSettings()
 	{
 		var c = Control("placed");
 		c.AlignH = Barcodes.PDF417.HorizontalAlignment.hRight;
@@ -200,7 +224,13 @@ public class PDF417ControlTests
 			Assert.Equal(Color.Black.ToArgb(), bmp.GetPixel(600 - 2 * x - 1, 600 - 2 * x - rows * 3 * x).ToArgb());
 			Assert.Equal(Color.White.ToArgb(), bmp.GetPixel(600 - 2 * x - 1, 600 - 2 * x - rows * 3 * x - 1).ToArgb());
 		}
-		Assert.Equal(ErrorCodes.EC_INVALIDARG, c.DrawPDF417ToSize(0, 0, 10, 10, Dimensions.dmPixels, Graphics.FromImage(new Bitmap(20, 20))));
+		using (var small = new Bitmap(20, 20))
+		using (var g = Graphics.FromImage(small))
+			Assert.Equal(ErrorCodes.EC_INVALIDARG, c.DrawPDF417ToSize(0, 0, 10, 10, Dimensions.dmPixels, g));
+
+		c.Transparent = true;
+		using (var bmp = Paint(c))
+			Assert.Equal(0, bmp.GetPixel(0, 0).ToArgb());
 
 		c.FreezeEncode = true;
 		c.DataToEncode = "changed";

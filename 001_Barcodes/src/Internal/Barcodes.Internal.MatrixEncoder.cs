@@ -336,7 +336,8 @@ namespace Barcodes.Internal
 
         /// <summary>
         /// Pads the data codewords (129, then 253-state randomised pads), adds the Reed-Solomon
-        /// codewords of each interleaved block and lays out the symbol.
+        /// codewords of each interleaved block and lays out the symbol. Data codeword i belongs to
+        /// block i mod blocks.
         /// </summary>
         private DrawMatrix Finish(SymbolSpec spec, CodewordBuffer buf)
         {
@@ -361,8 +362,12 @@ namespace Barcodes.Internal
                 for (int i = 0; i < block.Length; i++)
                     block[i] = (byte)buf[b + i * blocks];
                 byte[] ecc = gf.Encode(block);
+                // The whole stream is dealt round the blocks, so the error codewords of block b
+                // sit where position mod blocks is b. Only 144x144 (1558 data codewords in 10
+                // blocks) does not start them at block 0.
+                int first = cap + ((b - cap) % blocks + blocks) % blocks;
                 for (int j = 0; j < eccPerBlock; j++)
-                    cells[cap + j * blocks + b] = new ModuleCell(ecc[j], false);
+                    cells[first + j * blocks] = new ModuleCell(ecc[j], false);
             }
             CodewordList list = new CodewordList(cells.Length);
             list.AddRange(cells);
@@ -494,15 +499,15 @@ namespace Barcodes.Internal
                 return m_error;
             try
             {
-                using (Bitmap bmp = new Bitmap(cx, cy))
-                {
-                    ErrorCodes ec;
-                    using (Graphics g = Graphics.FromImage(bmp))
-                        ec = Render(g, new RectangleF(0, 0, cx, cy), true);
-                    if (ec != ErrorCodes.EC_OK)
-                        return ec;
-                    System.Windows.Forms.Clipboard.SetImage(bmp);
-                }
+                // The bitmap is not disposed: Mono's clipboard reads it only when another
+                // program asks for it.
+                Bitmap bmp = new Bitmap(cx, cy);
+                ErrorCodes ec;
+                using (Graphics g = Graphics.FromImage(bmp))
+                    ec = Render(g, new RectangleF(0, 0, cx, cy), true);
+                if (ec != ErrorCodes.EC_OK)
+                    return ec;
+                System.Windows.Forms.Clipboard.SetImage(bmp);
             }
             catch (Exception)
             {

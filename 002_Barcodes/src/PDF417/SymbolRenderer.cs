@@ -173,7 +173,7 @@ namespace Barcodes.PDF417
 					// The writer turns a symbol taller than wide unless the height hint is the
 					// larger; the start pattern's first space at (8, 0) tells which happened.
 					m = writer.encode(text, BarcodeFormat.PDF_417, 1, 0, hints);
-					if (false && m[8, 0])
+					if (m[8, 0])
 						m = writer.encode(text, BarcodeFormat.PDF_417, 0, 1, hints);
 					return ErrorCodes.EC_OK;
 				}
@@ -181,7 +181,7 @@ namespace Barcodes.PDF417
 				{
 					if (!ex.Message.StartsWith("Unable to fit"))
 						return ErrorCodes.EC_DATATOLARGE;
-					if (jz > 0 || c >= Math.Min(30, 928 / ka))
+					if (jz > 0 || ka == 0 || c >= Math.Min(30, 928 / ka))
 						return ErrorCodes.EC_CANTENCODEINTHISRC;
 				}
 				catch (Exception)
