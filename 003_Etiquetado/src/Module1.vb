@@ -13,6 +13,9 @@ Module Module1
     Public Aplicacion As VarApli
 
     Sub Main(ByVal args() As String)
+        ' The screens opened by name read the app-wide datasets, which frmProyectoImpresion would create.
+        Aplicacion.dsProyecto = New dsProyectoImpresion
+        Aplicacion.dsTiposBultos = New dsTiposBultosPalet
         Application.Run(CType(Activator.CreateInstance(Type.GetType("Etiquetado." & If(args.Length > 0, args(0), "frmProyectoImpresion"), True)), Form))
     End Sub
 
