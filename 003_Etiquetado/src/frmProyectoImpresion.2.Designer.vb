@@ -1524,10 +1524,10 @@ Partial Class frmProyectoImpresion
         '
         'DataMatrix
         '
-        Me.DataMatrix.AlignH = Barcodes.DataMatrix.HorizontalAlignment.hRight
-        Me.DataMatrix.AlignV = Barcodes.DataMatrix.VerticalAlignment.vBottom
+        Me.DataMatrix.AlignH = Barcodes.DataMatrix.HorizontalAlignment.hLeft
+        Me.DataMatrix.AlignV = Barcodes.DataMatrix.VerticalAlignment.vTop
         Me.DataMatrix.DataToEncode = "1234567"
-        Me.DataMatrix.EncodingMode = Barcodes.DataMatrix.EncodingModes.ASCII
+        Me.DataMatrix.EncodingMode = Barcodes.DataMatrix.EncodingModes.eBASE256
         Me.DataMatrix.FreezeEncode = False
         Me.DataMatrix.JPEGQuality = 100
         Me.DataMatrix.Location = New System.Drawing.Point(307, 0)
@@ -1547,8 +1547,8 @@ Partial Class frmProyectoImpresion
         '
         'PdF417
         '
-        Me.PdF417.AlignH = Barcodes.PDF417.HorizontalAlignment.hRight
-        Me.PdF417.AlignV = Barcodes.PDF417.VerticalAlignment.vBottom
+        Me.PdF417.AlignH = Barcodes.PDF417.HorizontalAlignment.hCenter
+        Me.PdF417.AlignV = Barcodes.PDF417.VerticalAlignment.vCenter
         Me.PdF417.CompactionMode = Barcodes.PDF417.CompactionModes.cmByte
         Me.PdF417.CompactPDF = False
         Me.PdF417.DataColumns = 6

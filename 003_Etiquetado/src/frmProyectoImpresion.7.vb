@@ -14,7 +14,7 @@ Partial Public Class frmProyectoImpresion
                 ' Lets the control process pending messages for the new data before it is drawn to
                 ' the bitmap.
                 Application.DoEvents()
-                Dim bmpTemp As New Bitmap(PdF417.Height, PdF417.Width)
+                Dim bmpTemp As New Bitmap(PdF417.Width, PdF417.Height)
                 Dim Destino As New Rectangle(0, 0, PdF417.Width - 1, PdF417.Height - 1)
                 PdF417.DrawToBitmap(bmpTemp, Destino)
                 Dim imgSource As Image = bmpTemp

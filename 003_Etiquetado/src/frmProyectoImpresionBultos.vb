@@ -287,7 +287,7 @@ Partial Public Class frmProyectoImpresion
                 Dim bBalanzas As Bitmap
                 Dim iImagen1 As Image
 
-                bBalanzas = New Bitmap(DataMatrix.Height, DataMatrix.Width)
+                bBalanzas = New Bitmap(DataMatrix.Width, DataMatrix.Height)
                 Dim RectNivelBalanza As New Rectangle(0, 0, (DataMatrix.Width - 1), (DataMatrix.Height - 1))
                 DataMatrix.DrawToBitmap(bBalanzas, RectNivelBalanza)
 
