@@ -1,6 +1,9 @@
 Imports System.Collections.Generic
 Imports System.Threading
 
+' The screens share one UI thread and the answers queued here, so tests run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Test helper: runs the program's screens on one UI thread, as Module1.Main opens them, and
 ''' answers the modal windows they open, in order: a DialogResult answers a message box, a String
