@@ -13,6 +13,8 @@ Module Module1
     Public Aplicacion As VarApli
 
     Sub Main(ByVal args() As String)
+        ' The dialogs opened by name read the project DataSet, which frmProyectoImpresion creates on load.
+        Aplicacion.dsProyecto = New dsProyectoImpresion
         Application.Run(CType(Activator.CreateInstance(Type.GetType("Etiquetado." & If(args.Length > 0, args(0), "frmProyectoImpresion"), True)), Form))
     End Sub
 
