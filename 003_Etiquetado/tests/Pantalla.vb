@@ -67,9 +67,12 @@ Public Module Pantalla
         Reloj = New System.Windows.Forms.Timer()
         Reloj.Interval = 50
         AddHandler Reloj.Tick, Sub()
+                                   ' The last modal window opened is the one waiting for an answer.
+                                   Dim ultima As Form = Nothing
                                    For Each f As Form In Application.OpenForms
-                                       If f.Modal AndAlso f.Visible Then Contestar(f) : Exit Sub
+                                       If f.Modal AndAlso f.Visible Then ultima = f
                                    Next
+                                   If ultima IsNot Nothing Then Contestar(ultima)
                                End Sub
         Reloj.Start()
     End Sub
