@@ -28,7 +28,9 @@ Partial Public Class frmProyectoImpresion
                             If Not .CurrentCell.IsInEditMode Then
                                 ' F2 opens the editor first, and the key is then sent again below.
                                 ' Without this, the pressed key would not reach the cell.
-                                SendKeys.SendWait("{F2}")
+                                ' Under Mono SendKeys sends F2 as Q, and the grid itself passes the
+                                ' pressed key on to the open editor.
+                                .BeginEdit(True) : Exit Sub
                                 If e.KeyCode = Keys.Delete Then
                                     SendKeys.SendWait("{Delete}")
                                 Else
@@ -87,7 +89,7 @@ Partial Public Class frmProyectoImpresion
                         ' Double-click opens the editor only under the same rule as typing: the
                         ' row needs an ID and the serial-number flag. Any exception is discarded.
                         If .Item(cIDPalets.Name, e.RowIndex).Value <> "" And .Item(cConNSeriePalets.Name, e.RowIndex).Value = True Then
-                            SendKeys.SendWait("{F2}")
+                            .BeginEdit(True)
                         End If
                     End If
                 End With

@@ -41,6 +41,50 @@ namespace AdvancedDataGridView
             }
         }
 
+        // Mono's grid opens the editor when the current cell is clicked again or a key is typed on it
+        // (before its KeyDown), whatever the EditMode; with EditProgrammatically only the program
+        // opens it (from its KeyDown), so those openings are refused here (a Space typed to expand a
+        // node went into the node's text, a key on a pallet row opened its serial cell).
+        private bool monoKeyEdit;
+
+        protected override bool ProcessKeyEventArgs(ref Message m)
+        {
+            monoKeyEdit = EditMode == DataGridViewEditMode.EditProgrammatically;
+            try
+            {
+                return base.ProcessKeyEventArgs(ref m);
+            }
+            finally
+            {
+                monoKeyEdit = false;
+            }
+        }
+
+        protected override void OnKeyDown(KeyEventArgs e)
+        {
+            monoKeyEdit = false;
+            base.OnKeyDown(e);
+        }
+
+        protected override void OnKeyPress(KeyPressEventArgs e)
+        {
+            monoKeyEdit = false;
+            base.OnKeyPress(e);
+        }
+
+        protected override void OnCellBeginEdit(DataGridViewCellCancelEventArgs e)
+        {
+            e.Cancel |= monoKeyEdit;
+            base.OnCellBeginEdit(e);
+        }
+
+        protected override bool SetCurrentCellAddressCore(int columnIndex, int rowIndex, bool setAnchorCellAddress,
+            bool validateCurrentCell, bool throughMouseClick)
+        {
+            return base.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell,
+                throughMouseClick && EditMode != DataGridViewEditMode.EditProgrammatically);
+        }
+
         // Mono's grid moves onto hidden rows with Up, Down and Page Down (losing the current cell),
         // so these keys step over the rows under collapsed nodes here. Shift adds the new row to
         // the selection.
