@@ -1,13 +1,10 @@
-Imports System.IO
-Imports System.IO.Compression
-
 ''' <summary>
 ''' GZip compression of a byte array and back; DecompressByte(CompressByte(b)) gives b again.
 ''' </summary>
 Public Class GZIP2
     Public Function CompressByte(ByVal Datos() As Byte) As Byte()
-        Using ms As New MemoryStream
-            Using gz As New GZipStream(ms, CompressionMode.Compress)
+        Using ms As New System.IO.MemoryStream
+            Using gz As New System.IO.Compression.GZipStream(ms, System.IO.Compression.CompressionMode.Compress)
                 gz.Write(Datos, 0, Datos.Length)
             End Using
             Return ms.ToArray()
@@ -15,7 +12,7 @@ Public Class GZIP2
     End Function
 
     Public Function DecompressByte(ByVal Datos() As Byte) As Byte()
-        Using gz As New GZipStream(New MemoryStream(Datos), CompressionMode.Decompress), ms As New MemoryStream
+        Using gz As New System.IO.Compression.GZipStream(New System.IO.MemoryStream(Datos), System.IO.Compression.CompressionMode.Decompress), ms As New System.IO.MemoryStream
             gz.CopyTo(ms)
             Return ms.ToArray()
         End Using

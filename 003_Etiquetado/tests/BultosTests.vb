@@ -1,5 +1,3 @@
-Imports Etiquetado.Tests.PaletsTests
-
 Public Class BultosTests
     ''' <summary>Box view with 3 boxes of 1 Monitor each, on no pallet.</summary>
     Private Shared Function ConBultos() As Etiquetado.frmProyectoImpresion

@@ -1,8 +1,3 @@
-Imports System.IO
-Imports System.Text
-Imports System.Linq
-Imports System.Collections.Generic
-
 Public Class EtiquetasTests
     Private Shared ReadOnly Latin1 As Encoding = Encoding.GetEncoding(28591)
     Private Shared ReadOnly Impresos As String = Environment.GetEnvironmentVariable("ETIQUETADO_PRINT_DIR")

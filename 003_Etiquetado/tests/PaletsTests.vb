@@ -1,6 +1,3 @@
-Imports System.IO
-Imports System.Runtime.InteropServices
-
 Public Class PaletsTests
     Private Shared ReadOnly Pedido As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Datos", "pedido.xml")
 

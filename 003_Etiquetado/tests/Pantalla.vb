@@ -1,6 +1,3 @@
-Imports System.Collections.Generic
-Imports System.Threading
-
 ' The screens share one UI thread and the answers queued here, so tests run one at a time.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 

@@ -1,6 +1,3 @@
-Imports System.IO
-Imports System.Linq
-
 Public Class PedidoTests
     Private Shared Function Datos(ByVal Nombre As String) As String
         Return Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Datos", Nombre)

@@ -1,5 +1,3 @@
-Imports System.IO
-
 Public Class ProyectoTests
     Private Shared ReadOnly Pedido As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Datos", "pedido.xml")
 

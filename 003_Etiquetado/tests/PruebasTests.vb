@@ -1,6 +1,3 @@
-Imports System.IO
-Imports System.Threading
-
 Public Class PruebasTests
     Private Const Texto As String = "EXP-1;P01;Proveedor Uno" & vbCrLf & "Monitor;SN001" & vbCrLf & "Monitor;SN002"
 
