@@ -28,11 +28,6 @@ Public Class EtiquetasTests
         Return f
     End Function
 
-    Private Shared Sub Cerrar(ByVal f As Form)
-        Responder(DialogResult.No)
-        f.Close()
-    End Sub
-
     Private Shared Function Temporal(ByVal Nombre As String) As String
         File.Delete(Path.Combine(Path.GetTempPath(), Nombre))
         Return Path.Combine(Path.GetTempPath(), Nombre)

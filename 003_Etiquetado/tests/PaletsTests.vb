@@ -37,8 +37,7 @@ Public Class PaletsTests
                  Try
                      Prueba(f)
                  Finally
-                     Responder(DialogResult.No)
-                     f.Close()
+                     Cerrar(f)
                  End Try
              End Sub)
     End Sub

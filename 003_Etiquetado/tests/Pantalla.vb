@@ -52,6 +52,12 @@ Public Module Pantalla
         Return f
     End Function
 
+    ''' <summary>Closes a project screen, answering No to its save prompt.</summary>
+    Public Sub Cerrar(ByVal f As Form)
+        Responder(DialogResult.No)
+        f.Close()
+    End Sub
+
     ''' <summary>Queues the answers for the modal windows that the next action opens. A window
     ''' that finds no answer left is cancelled, and "?" is added to Avisos.</summary>
     Public Sub Responder(ByVal ParamArray r() As Object)

@@ -9,11 +9,6 @@ Public Class PedidoTests
         Return f
     End Function
 
-    Private Shared Sub Cerrar(ByVal f As Form)
-        Responder(DialogResult.No)
-        f.Close()
-    End Sub
-
     ''' <summary>Loads the order; then the supplier dialog shows the labels and writes back what
     ''' it accepts.</summary>
     <Fact>

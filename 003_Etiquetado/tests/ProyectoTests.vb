@@ -43,8 +43,7 @@ Public Class ProyectoTests
                  Assert.Equal("Prueba", f.txtNombre.Text)
                  Assert.Equal(2, f.lstArticulosPedido.Items.Count)
                  Assert.Equal(2, Etiquetado.Module1.Aplicacion.dsProyecto.ElementosArticulosPedido.Rows.Count)
-                 Responder(DialogResult.No)
-                 f.Close()
+                 Cerrar(f)
              End Sub)
     End Sub
 
