@@ -184,9 +184,12 @@ public class PDF417ControlTests
 		yield return new object[] { (Action<PDF417Control>)(c => c.DataToEncode = "\u20ac"), ErrorCodes.EC_INVALIDDATATOENCODE };
 		yield return new object[] { (Action<PDF417Control>)(c => { c.CompactionMode = CompactionModes.cmText; c.DataToEncode = "a~x01"; }), ErrorCodes.EC_INVALIDDATAFORTEXT };
 		yield return new object[] { (Action<PDF417Control>)(c => { c.CompactionMode = CompactionModes.cmNumeric; c.DataToEncode = "12a"; }), ErrorCodes.EC_INVALIDDATAFORNUMERIC };
-		yield return new object[] { (Action<PDF417Control>)(c => { c.MacroPDF = true; c.MacroPDFFileID = "1"; c.MacroPDFSegmentIdx = 2; c.MacroPDFSegmentCount = 2; }), ErrorCodes.EC_MACROPDFINVALIDSEGMENTIDXORCOUNT };
+		yield return new object[] { (Action<PDF417Control>)(c => { c.MacroPDF = true; c.MacroPDFFileID = "123"; c.MacroPDFSegmentIdx = 2; c.MacroPDFSegmentCount = 2; }), ErrorCodes.EC_MACROPDFINVALIDSEGMENTIDXORCOUNT };
 		yield return new object[] { (Action<PDF417Control>)(c => { c.MacroPDF = true; c.MacroPDFFileID = ""; }), ErrorCodes.EC_MACROPDFINVALIDFILEID };
-		yield return new object[] { (Action<PDF417Control>)(c => { c.MacroPDF = true; c.MacroPDFFileID = "1"; c.MacroPDFTimeStamp = "ayer"; }), ErrorCodes.EC_MACROPDFINVALIDTIMESTAMP };
+		// A file ID is groups of three digits, each 000 to 899.
+		yield return new object[] { (Action<PDF417Control>)(c => { c.MacroPDF = true; c.MacroPDFFileID = "1234"; }), ErrorCodes.EC_MACROPDFINVALIDFILEID };
+		yield return new object[] { (Action<PDF417Control>)(c => { c.MacroPDF = true; c.MacroPDFFileID = "999"; }), ErrorCodes.EC_MACROPDFINVALIDFILEID };
+		yield return new object[] { (Action<PDF417Control>)(c => { c.MacroPDF = true; c.MacroPDFFileID = "123"; c.MacroPDFTimeStamp = "ayer"; }), ErrorCodes.EC_MACROPDFINVALIDTIMESTAMP };
 	}
 
 	[Theory]
@@ -232,13 +235,17 @@ public class PDF417ControlTests
 		using (var bmp = Paint(c))
 			Assert.Equal(0, bmp.GetPixel(0, 0).ToArgb());
 
+		// Frozen before anything was drawn or saved, the symbol is that of the data of that moment.
+		c = Control("CONGELADO-C");
 		c.FreezeEncode = true;
-		c.DataToEncode = "changed";
-		using (var bmp = Paint(c))
-			Assert.Equal("placed", Decode(bmp).Text);
+		c.DataToEncode = "CONGELADO-D";
+		string file = Path.Combine(Path.GetTempPath(), "pdf417frozen.png");
+		Assert.Equal(ErrorCodes.EC_OK, c.SaveToImageFile(3, 2, file, 200, Dimensions.dmInches));
+		using (var bmp = new Bitmap(file))
+			Assert.Equal("CONGELADO-C", Decode(bmp).Text);
 		c.FreezeEncode = false;
 		using (var bmp = Paint(c))
-			Assert.Equal("changed", Decode(bmp).Text);
+			Assert.Equal("CONGELADO-D", Decode(bmp).Text);
 	}
 
 	[Theory]
@@ -255,5 +262,14 @@ public class PDF417ControlTests
 			Assert.Equal("saved \u00e9", Decode(bmp).Text);
 		}
 		Assert.Equal(ErrorCodes.EC_INVALIDARG, c.SaveToImageFile(3, 2, Path.ChangeExtension(file, "xyz"), 200, Dimensions.dmInches));
+	}
+
+	[Fact]
+	public void CopyToClipboardLeavesTheImageToTheClipboard()
+	{
+		Assert.Equal(ErrorCodes.EC_OK, Control("copied").CopyToClipboard(600, 400));
+		// Mono's clipboard keeps the image object itself: disposed, it made these calls throw.
+		Assert.True(System.Windows.Forms.Clipboard.ContainsImage());
+		System.Windows.Forms.Clipboard.GetImage();
 	}
 }

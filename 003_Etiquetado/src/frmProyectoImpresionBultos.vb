@@ -302,8 +302,9 @@ Partial Public Class frmProyectoImpresion
                 Loop
 
                 If Origen <= 200 Then
-                    ' Five pixels of white are kept as a margin around the code.
-                    If Origen > 5 Then Origen -= 5
+                    ' Five pixels of white, or all there is when there are fewer, are kept as a
+                    ' margin around the code.
+                    If Origen > 5 Then Origen -= 5 Else Origen = 0
                     Dim DestRect As New Rectangle(Origen, Origen, iImagen1.Width - Origen, iImagen1.Height - Origen)
                     DatamatrixBmap = New Bitmap(iImagen1, iImagen1.Width, iImagen1.Height)
 

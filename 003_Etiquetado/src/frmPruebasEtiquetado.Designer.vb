@@ -149,7 +149,7 @@ Partial Class frmPruebasEtiquetado
         '
         Me.PdF417.AlignH = Barcodes.PDF417.HorizontalAlignment.hCenter
         Me.PdF417.AlignV = Barcodes.PDF417.VerticalAlignment.vCenter
-        Me.PdF417.CompactionMode = Barcodes.PDF417.CompactionModes.cmText
+        Me.PdF417.CompactionMode = Barcodes.PDF417.CompactionModes.cmAuto
         Me.PdF417.CompactPDF = False
         Me.PdF417.DataColumns = 6
         Me.PdF417.DataRows = 0

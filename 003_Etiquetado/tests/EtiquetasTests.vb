@@ -47,15 +47,9 @@ Public Class EtiquetasTests
         Return ds.Tables(0)
     End Function
 
-    ''' <summary>The barcode text of the JPEG as printed on a white label (large DataMatrix images have no margin).</summary>
+    ''' <summary>The barcode text of the JPEG as it is written.</summary>
     Private Shared Function Leer(ByVal Jpeg As Byte()) As String
-        Dim imagen As New Bitmap(New MemoryStream(Jpeg))
-        Dim etiqueta As New Bitmap(imagen.Width + 40, imagen.Height + 40)
-        Using g As Graphics = Graphics.FromImage(etiqueta)
-            g.Clear(Color.White)
-            g.DrawImage(imagen, 20, 20, imagen.Width, imagen.Height)
-        End Using
-        Dim r = New ZXing.BarcodeReader() With {.Options = New ZXing.Common.DecodingOptions With {.TryHarder = True}}.Decode(etiqueta)
+        Dim r = New ZXing.BarcodeReader() With {.Options = New ZXing.Common.DecodingOptions With {.TryHarder = True}}.Decode(New Bitmap(New MemoryStream(Jpeg)))
         Return If(r Is Nothing, Nothing, r.Text)
     End Function
 
@@ -165,19 +159,20 @@ Public Class EtiquetasTests
              End Sub)
     End Sub
 
-    ''' <summary>A pallet whose compressed text needs several chunks of 1043 characters with their header: each
-    ''' printed DataMatrix reads back as its chunk (one that does not fit paints blank), and together they decompress.</summary>
+    ''' <summary>A pallet of 40 boxes of 5 units with 32-character serials: its compressed text needs five chunks of 1043
+    ''' characters with their header, four to a label row. Each DataMatrix reads back, as written, as its chunk (one that
+    ''' does not fit paints blank; one that keeps no white margin does not read), and together they decompress.</summary>
     <Fact>
     Public Sub LasEtiquetasDeUnPaletGrandeSeTrocean()
         Dim azar As New Random(3)
         Dim lineas As New StringBuilder(File.ReadAllText(Csv).Split(ChrW(10)).Take(3).Aggregate(Function(a, b) a & ChrW(10) & b) & ChrW(10))
         Dim texto As New StringBuilder("#G#|P01|EXP-1|A|1|77" & vbCr & "#L#" & vbCr)
         Dim series As New StringBuilder("#A#|ADJ1|1|0012/A|E1" & vbCr)
-        For b As Integer = 1 To 60
-            texto.Append(b & "|" & b & "|60" & vbCr)
-            For u As Integer = 1 To 10
-                Dim serie As String = "SN" & azar.Next(10000000, 99999999)
-                lineas.Append(b & ";1;" & b & ";" & b & ";60;ADJ1;1;0012/A;A;Monitor;" & u & ";E1;" & serie & ChrW(10))
+        For b As Integer = 1 To 40
+            texto.Append(b & "|" & b & "|40" & vbCr)
+            For u As Integer = 1 To 5
+                Dim serie As New String(Enumerable.Range(0, 32).Select(Function(x) "ABCDEFGHIJKLMNOPQRSTUVWXYZ0123456789"(azar.Next(36))).ToArray())
+                lineas.Append(b & ";1;" & b & ";" & b & ";40;ADJ1;1;0012/A;A;Monitor;" & u & ";E1;" & serie & ChrW(10))
                 series.Append(b & "|" & serie & vbCr)
             Next
         Next
@@ -191,20 +186,18 @@ Public Class EtiquetasTests
                  Responder(Aceptar(), xml)
                  f.btnGenerarXMLEtiquetasPalet.PerformClick()
                  Cerrar(f)
-                 Dim datos As DataRow = Tabla(xml).Rows(0), imagenes As DataRow = Tabla(impreso).Rows(0)
+                 Dim datos = Tabla(xml).Rows.Cast(Of DataRow).ToList(), imagenes = Tabla(impreso).Rows.Cast(Of DataRow).ToList()
+                 Assert.Equal(New String() {"1/2", "2/2"}, datos.Select(Function(d) CStr(d!NEtiqueta)))
                  Dim comprimido As New List(Of Byte)
-                 Dim n As Integer = Enumerable.Range(1, 4).Count(Function(i) datos("Etiqueta" & i) IsNot DBNull.Value)
-                 For i As Integer = 1 To n
-                     Dim trozo As String = Latin1.GetString(CType(datos("Etiqueta" & i), Byte()))
-                     Assert.Equal(trozo, Leer(CType(imagenes("Etiqueta" & i), Byte())))
+                 For k As Integer = 0 To 4
+                     Dim trozo As String = Latin1.GetString(CType(datos(k \ 4)("Etiqueta" & (k Mod 4 + 1)), Byte()))
+                     Assert.Equal(trozo, Leer(CType(imagenes(k \ 4)("Etiqueta" & (k Mod 4 + 1)), Byte())))
                      Dim cabecera As String = trozo.Substring(0, trozo.IndexOf(vbCr) + 1)
-                     Assert.Equal("#CAB#" & (trozo.Length - cabecera.Length - 1).ToString("0000") & "#1|P01|EXP-1|" & i & "1|" & n.ToString("00") & "|77" & vbCr, cabecera)
+                     Assert.Equal("#CAB#" & (trozo.Length - cabecera.Length - 1).ToString("0000") & "#1|P01|EXP-1|" & (k Mod 4 + 1) & (k \ 4 + 1) & "|05|77" & vbCr, cabecera)
+                     ' Every chunk but the last fills the 1043 characters.
+                     If k < 4 Then Assert.Equal(1043, trozo.Length)
                      comprimido.AddRange(Latin1.GetBytes(trozo.Substring(cabecera.Length, trozo.Length - cabecera.Length - 1)))
                  Next
-                 Assert.True(n > 1)
-                 ' Every chunk but the last fills the 1043 characters.
-                 Assert.All(Enumerable.Range(1, n - 1), Sub(i) Assert.Equal(1043, CType(datos("Etiqueta" & i), Byte()).Length))
-                 Assert.Equal("1/1", datos!NEtiqueta)
                  Assert.Equal(texto.ToString() & series.ToString() & "#F#", Descomprimir(comprimido.ToArray()))
              End Sub)
     End Sub

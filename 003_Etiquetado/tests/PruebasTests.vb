@@ -1,16 +1,19 @@
 Public Class PruebasTests
     Private Const Texto As String = "EXP-1;P01;Proveedor Uno" & vbCrLf & "Monitor;SN001" & vbCrLf & "Monitor;SN002"
 
-    <Fact>
-    Public Sub Boton1ComprimeYCompruebaLaVuelta()
+    ''' <summary>An empty text makes the round trip too.</summary>
+    <Theory>
+    <InlineData(Texto)>
+    <InlineData("")>
+    Public Sub Boton1ComprimeYCompruebaLaVuelta(ByVal Enviado As String)
         EnUI(Sub()
                  Dim f As Etiquetado.frmPruebasEtiquetado = Abrir("frmPruebasEtiquetado")
-                 f.txtEnviado.Text = Texto
+                 f.txtEnviado.Text = Enviado
                  Responder(DialogResult.OK)
                  f.Button1.PerformClick()
                  Assert.Equal(New String() {"Es Identica"}, Avisos.ToArray())
-                 Assert.Equal(CStr(Texto.Length), f.lblPrevia.Text)
-                 Assert.Equal(CStr(Texto.Length), f.lblDescomprimida.Text)
+                 Assert.Equal(CStr(Enviado.Length), f.lblPrevia.Text)
+                 Assert.Equal(CStr(Enviado.Length), f.lblDescomprimida.Text)
                  ' Header "#CAB#n#" + CR, then n characters as "~x" and two hex digits each.
                  Dim cabecera As String = "#CAB#" & f.lblComprimida.Text & "#" & vbCr
                  Dim datos As String = f.PdF417.DataToEncode
@@ -22,7 +25,12 @@ Public Class PruebasTests
                      Assert.Equal("~x", hexa.Substring(i * 4, 2))
                      bytes(i) = Convert.ToByte(hexa.Substring(i * 4 + 2, 2), 16)
                  Next
-                 Assert.Equal(Texto, Text.Encoding.ASCII.GetString(New Etiquetado.GZIP2().DecompressByte(bytes)))
+                 Assert.Equal(Enviado, Text.Encoding.ASCII.GetString(New Etiquetado.GZIP2().DecompressByte(bytes)))
+                 ' The control paints the header and the compressed bytes.
+                 Dim imagen As New Bitmap(f.PdF417.Width, f.PdF417.Height)
+                 f.PdF417.DrawToBitmap(imagen, New Rectangle(0, 0, imagen.Width, imagen.Height))
+                 Dim leido = New ZXing.BarcodeReader() With {.Options = New ZXing.Common.DecodingOptions With {.TryHarder = True}}.Decode(imagen)
+                 Assert.Equal(cabecera & Text.Encoding.GetEncoding(28591).GetString(bytes), leido.Text)
                  f.Close()
              End Sub)
     End Sub

@@ -43,7 +43,17 @@ namespace Barcodes.PDF417
 		internal int ks = -1;
 		internal int kt = -1;
 		internal int ku = 100;
-		internal bool kv;
+		private bool frozen;
+
+		/// <summary>
+		/// FreezeEncode. Setting it encodes the settings of that moment, and that symbol stands
+		/// until it is lifted.
+		/// </summary>
+		internal bool kv
+		{
+			get { return frozen; }
+			set { if (value) Encode(); frozen = value; }
+		}
 
 		/// <summary>
 		/// The last encoded symbol: one cell per module, one row per symbol row. Null whenever
@@ -55,7 +65,7 @@ namespace Barcodes.PDF417
 
 		/// <summary>
 		/// Encodes again when a setting that shapes the symbol changed since the last encoding.
-		/// While FreezeEncode is set the last result stands.
+		/// While FreezeEncode is set the result of the moment it was set stands.
 		/// </summary>
 		private ErrorCodes Encode()
 		{
@@ -134,7 +144,8 @@ namespace Barcodes.PDF417
 					return ErrorCodes.EC_MACROPDFINVALIDSEGMENTCOUNT;
 				if (km >= kl)
 					return ErrorCodes.EC_MACROPDFINVALIDSEGMENTIDXORCOUNT;
-				if (string.IsNullOrEmpty(kn) || !IsText(kn))
+				// The file ID is groups of three digits, each 000 to 899.
+				if (!System.Text.RegularExpressions.Regex.IsMatch(kn ?? "", "^([0-8][0-9][0-9])+\\z"))
 					return ErrorCodes.EC_MACROPDFINVALIDFILEID;
 				if (!IsText(ko))
 					return ErrorCodes.EC_MACROPDFINVALIDFILENAME;
@@ -313,20 +324,18 @@ namespace Barcodes.PDF417
 
 		internal ErrorCodes eq(int cx, int cy)
 		{
+			// The bitmap is left to the clipboard, which under Mono keeps and reads that object.
 			Bitmap bmp;
 			ErrorCodes err = DrawToBitmap(cx, cy, 0, out bmp);
-			using (bmp)
+			if (err != ErrorCodes.EC_OK)
+				return err;
+			try
 			{
-				if (err != ErrorCodes.EC_OK)
-					return err;
-				try
-				{
-					Clipboard.SetImage(bmp);
-				}
-				catch (Exception)
-				{
-					return ErrorCodes.EC_FAIL;
-				}
+				Clipboard.SetImage(bmp);
+			}
+			catch (Exception)
+			{
+				return ErrorCodes.EC_FAIL;
 			}
 			return ErrorCodes.EC_OK;
 		}
