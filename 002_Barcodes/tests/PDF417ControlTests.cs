@@ -21,10 +21,10 @@ public class PDF417ControlTests
 		};
 	}
 
-	// Painted as the program does it (CodigoPDF417): DrawToBitmap into a Height x Width bitmap.
+	// Painted as the program does it (CodigoPDF417): DrawToBitmap into a Width x Height bitmap.
 	static Bitmap Paint(PDF417Control c)
 	{
-		var bmp = new Bitmap(c.Height, c.Width);
+		var bmp = new Bitmap(c.Width, c.Height);
 		c.DrawToBitmap(bmp, new Rectangle(0, 0, c.Width - 1, c.Height - 1));
 		return bmp;
 	}
