@@ -26,7 +26,7 @@ Module ModuloComun
         Dim Numero As Integer
         Dim Resultado As String = ""
         For Numero = 1 To Cadena.Length
-            Resultado &= Hex(Asc(Mid(Cadena, Numero, 1)))
+            Resultado &= Hex(Asc(Mid(Cadena, Numero, 1))).PadLeft(2, "0"c)
         Next
         Return Resultado
     End Function
@@ -292,9 +292,12 @@ Public Function ItemSelec(ByVal obj As ListView) As Integer
 End Function
 Public Function ItemCheck(ByVal Obj As Windows.Forms.TreeView) As Integer
     Dim IndElemento As Integer, i As Integer
+    ' Every node of the tree: the top-level nodes, then each node's children as it is reached.
+    Dim Nodos As New ArrayList(Obj.Nodes)
     IndElemento = 0
     For i = 0 To Obj.GetNodeCount(True) - 1
-        If Obj.Nodes(i).Checked = True Then
+        Nodos.AddRange(Nodos(i).Nodes)
+        If Nodos(i).Checked = True Then
             IndElemento = IndElemento + 1
         End If
     Next

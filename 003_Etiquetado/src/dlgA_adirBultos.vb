@@ -128,7 +128,7 @@ Public Class dlgAñadirBultos
         End If
         If IsNumeric(txtTotalBultosLote.Text) = False Then
             MsgBox("Indique el total de bultos por lote.", MsgBoxStyle.Information)
-            SetFocus2(txtNBultoLote)
+            SetFocus2(txtTotalBultosLote)
             Exit Sub
         End If
         ' Compared as numbers, not text: as strings "10" < "9" would reject lot 9 of 10.
@@ -259,7 +259,7 @@ Public Class dlgAñadirBultos
             End If
 
             Dim dt As DataTable
-            Dim dv As New DataView(Aplicacion.dsProyecto.ElementosArticulosPedido, "NAdjudicacion='" & lstArticulos.SelectedItems(0).SubItems.Item(cNAdjudicacion.Index).Text & "' AND NLote='" & lstArticulos.SelectedItems(0).SubItems.Item(cNLote.Index).Text & "' AND NArticulo='" & lstArticulos.SelectedItems(0).SubItems.Item(cNArticulo.Index).Text & "'", "", DataViewRowState.CurrentRows)
+            Dim dv As New DataView(Aplicacion.dsProyecto.ElementosArticulosPedido, "NAdjudicacion='" & SQLstr(lstArticulos.SelectedItems(0).SubItems.Item(cNAdjudicacion.Index).Text) & "' AND NLote='" & SQLstr(lstArticulos.SelectedItems(0).SubItems.Item(cNLote.Index).Text) & "' AND NArticulo='" & SQLstr(lstArticulos.SelectedItems(0).SubItems.Item(cNArticulo.Index).Text) & "'", "", DataViewRowState.CurrentRows)
             dt = dv.ToTable
             If dt.Rows.Count > 0 Then
                 Dim lstItem As ListViewItem

@@ -45,6 +45,9 @@ Partial Public Class frmProyectoImpresion
 
             ' UltimoBultoPalet is 0, so box numbers restart at 1 on each pallet.
             AñadirBultosPalet(UltimoNpalet, 0, UltimoBulto)
+            ' A pass that adds no box lowers no Pendiente (a pending 0.25 makes a box of 0 units),
+            ' so every later pass would add none either.
+            If ExtraeCampo(Aplicacion.dsProyecto.ArticulosCajasPalet.Compute("max(NBultoGeneral)", ""), 0, True) = UltimoBulto Then Exit Do
             UltimoNpalet += 1
         Loop
 
@@ -53,9 +56,9 @@ Partial Public Class frmProyectoImpresion
         ' matching package row.
         For Each drArticulosPedido As DataRow In Aplicacion.dsProyecto.ElementosArticulosPedido
 
-            Dim dv2 As New DataView(Aplicacion.dsTiposBultos.ArticulosBultos, "NAdjudicacion='" & ExtraeCampo(drArticulosPedido.Item("NAdjudicacion"), "", True) _
-            & "' AND NLote='" & ExtraeCampo(drArticulosPedido.Item("NLote"), "", True) & "' AND NArticulo='" _
-            & ExtraeCampo(drArticulosPedido.Item("NArticulo"), "", True) & "' AND NElemento='" & ExtraeCampo(drArticulosPedido.Item("NElemento"), "", True) & "'", "", DataViewRowState.CurrentRows)
+            Dim dv2 As New DataView(Aplicacion.dsTiposBultos.ArticulosBultos, "NAdjudicacion='" & SQLstr(ExtraeCampo(drArticulosPedido.Item("NAdjudicacion"), "", True)) _
+            & "' AND NLote='" & SQLstr(ExtraeCampo(drArticulosPedido.Item("NLote"), "", True)) & "' AND NArticulo='" _
+            & SQLstr(ExtraeCampo(drArticulosPedido.Item("NArticulo"), "", True)) & "' AND NElemento='" & SQLstr(ExtraeCampo(drArticulosPedido.Item("NElemento"), "", True)) & "'", "", DataViewRowState.CurrentRows)
 
             Dim dt2 As DataTable = dv2.ToTable
 
@@ -190,13 +193,15 @@ Partial Public Class frmProyectoImpresion
     End Sub
 
     Private Sub ComprobarNumSeriePalets(ByVal NColumna As Integer, ByVal NFila As Integer)
-        Dim NPalet As Integer, NCaja As Integer, NAdjudicacion As String, NLote As Integer, NArticulo As String, NElemento As String
+        ' The text keys are escaped for the row filters below. The lot stays the text stored, so
+        ' "007" still matches "007".
+        Dim NPalet As Integer, NCaja As Integer, NAdjudicacion As String, NLote As String, NArticulo As String, NElemento As String
         NPalet = dgPalets.Item(cNPaletPalets.Name, NFila).Value
         NCaja = dgPalets.Item(cNCajaPalets.Name, NFila).Value
-        NAdjudicacion = dgPalets.Item(cNAdjudicacionPalets.Name, NFila).Value
-        NLote = dgPalets.Item(cNLotePalets.Name, NFila).Value
-        NArticulo = dgPalets.Item(cNArticuloPalets.Name, NFila).Value
-        NElemento = dgPalets.Item(cNElementoPalets.Name, NFila).Value
+        NAdjudicacion = SQLstr(dgPalets.Item(cNAdjudicacionPalets.Name, NFila).Value)
+        NLote = SQLstr(dgPalets.Item(cNLotePalets.Name, NFila).Value)
+        NArticulo = SQLstr(dgPalets.Item(cNArticuloPalets.Name, NFila).Value)
+        NElemento = SQLstr(dgPalets.Item(cNElementoPalets.Name, NFila).Value)
         Dim nid As Integer
         nid = dgPalets.Item(cIDPalets.Name, NFila).Value
 

@@ -213,7 +213,7 @@ Partial Public Class frmProyectoImpresion
                     ' using the first matching row. Elements the dialog does not list keep their
                     ' value.
                     For Each Elemento As DataRow In Aplicacion.dsProyecto.ElementosArticulosPedido
-                        Dim VArticulo As New DataView(Aplicacion.dsTiposBultos.ArticulosBultos, "NAdjudicacion='" & ExtraeCampo(Elemento("NAdjudicacion"), "", True) & "' AND NLote='" & ExtraeCampo(Elemento("NLote"), "", True) & "' AND NArticulo='" & ExtraeCampo(Elemento("NArticulo"), "", True) & "' AND NElemento='" & ExtraeCampo(Elemento("NElemento"), "", True) & "'", "", DataViewRowState.CurrentRows)
+                        Dim VArticulo As New DataView(Aplicacion.dsTiposBultos.ArticulosBultos, "NAdjudicacion='" & SQLstr(ExtraeCampo(Elemento("NAdjudicacion"), "", True)) & "' AND NLote='" & SQLstr(ExtraeCampo(Elemento("NLote"), "", True)) & "' AND NArticulo='" & SQLstr(ExtraeCampo(Elemento("NArticulo"), "", True)) & "' AND NElemento='" & SQLstr(ExtraeCampo(Elemento("NElemento"), "", True)) & "'", "", DataViewRowState.CurrentRows)
                         Dim Tabla As DataTable = VArticulo.ToTable
                         If Tabla.Rows.Count > 0 Then
                             Elemento("Pendiente") = CInt(ExtraeCampo(Tabla.Rows(0).Item("Pendiente"), 0, True))
@@ -223,6 +223,7 @@ Partial Public Class frmProyectoImpresion
 
                     CargarTablaPalets()
                 End If
+                añadirBultos.Dispose()
                 Exit Sub
             End If
         Next

@@ -28,7 +28,8 @@ Partial Public Class frmProyectoImpresion
                     ' Mid is 1-based, so starting at Length - 3 takes the last four characters.
                     ' For "a.csv" (length 5) it starts at 2 and yields ".csv".
                     If Mid(lblRutaNumSerie.Text, lblRutaNumSerie.Text.Length - 3).ToUpper = ".CSV" Then
-                        Dim sr As New System.IO.StreamReader(lblRutaNumSerie.Text, System.Text.Encoding.Default)
+                        ' Using closes the file on every path, a rejected header or a short line too.
+                        Using sr As New System.IO.StreamReader(lblRutaNumSerie.Text, System.Text.Encoding.Default)
                         ' Leemos la cabecera. 
                         Dim linea As String
                         Dim campos() As String
@@ -95,6 +96,7 @@ Partial Public Class frmProyectoImpresion
                         Else
                             MsgBox("Error cargando archivo de Números de serie: La cabecera de datos generales no existe o es incorrecta.", MsgBoxStyle.Exclamation)
                         End If
+                        End Using
 
 
                     ElseIf Mid(lblRutaNumSerie.Text, lblRutaNumSerie.Text.Length - 3).ToUpper = ".XLS" Then

@@ -38,6 +38,7 @@ Partial Public Class frmProyectoImpresion
                     ' 400-30=370. Then 370/1.6430333≈225.2, so PInicioY=(300-225.2)/2≈37.
                     PInicioY = (imgSource.Height - ((imgSource.Width - (PInicio * 2)) / Relacion)) / 2
                     Dim rectSource As New Rectangle(PInicio, PInicioY, imgSource.Width - PInicio, imgSource.Height - PInicioY)
+                    bmpSource.Dispose()
                     bmpSource = New Bitmap(imgSource, imgSource.Width, imgSource.Height)
                     Dim bmpMod As New Bitmap(imgSource.Width - (PInicio * 2), imgSource.Height - (PInicioY * 2))
                     Dim graphicTemp As Graphics = Graphics.FromImage(bmpMod)
@@ -45,10 +46,12 @@ Partial Public Class frmProyectoImpresion
                     graphicTemp.PixelOffsetMode = Drawing2D.PixelOffsetMode.HighQuality
                     graphicTemp.CompositingQuality = Drawing2D.CompositingQuality.HighQuality
                     graphicTemp.DrawImage(bmpSource, 0, 0, rectSource, GraphicsUnit.Pixel)
+                    graphicTemp.Dispose()
                     imgSource = bmpMod
                     Dim m As New MemoryStream
                     imgSource.Save(m, System.Drawing.Imaging.ImageFormat.Jpeg)
-                    Dim Array(m.Length) As Byte
+                    bmpMod.Dispose() : bmpSource.Dispose() : bmpTemp.Dispose()
+                    Dim Array(m.Length - 1) As Byte
                     m.Position = 0
                     m.Read(Array, 0, Convert.ToInt32(m.Length))
                     Return Array
@@ -71,7 +74,7 @@ Partial Public Class frmProyectoImpresion
         Dim M As New MemoryStream
         Bmp.SetPixel(0, 0, System.Drawing.Color.White)
         Bmp.Save(M, System.Drawing.Imaging.ImageFormat.Jpeg)
-        Dim Array(M.Length) As Byte
+        Dim Array(M.Length - 1) As Byte
         M.Position = 0
         M.Read(Array, 0, Convert.ToInt32(M.Length))
         Return Array
@@ -151,7 +154,7 @@ Partial Public Class frmProyectoImpresion
             For Each FilaOriginal In Aplicacion.dsProyecto.ElementosArticulosPedido
                 ' Copies Pendiente back to each order line, matching on NAdjudicacion, NLote,
                 ' NArticulo and NElemento. Lines with no match keep their value.
-                Dim DV As New DataView(Aplicacion.dsTiposBultos.ArticulosBultos, "NAdjudicacion='" & ExtraeCampo(FilaOriginal.Item("NAdjudicacion"), "", True) & "' AND NLote='" & ExtraeCampo(FilaOriginal.Item("NLote"), "", True) & "' AND NArticulo='" & ExtraeCampo(FilaOriginal.Item("NArticulo"), "", True) & "' AND NElemento='" & ExtraeCampo(FilaOriginal.Item("NElemento"), "", True) & "'", "", DataViewRowState.CurrentRows)
+                Dim DV As New DataView(Aplicacion.dsTiposBultos.ArticulosBultos, "NAdjudicacion='" & SQLstr(ExtraeCampo(FilaOriginal.Item("NAdjudicacion"), "", True)) & "' AND NLote='" & SQLstr(ExtraeCampo(FilaOriginal.Item("NLote"), "", True)) & "' AND NArticulo='" & SQLstr(ExtraeCampo(FilaOriginal.Item("NArticulo"), "", True)) & "' AND NElemento='" & SQLstr(ExtraeCampo(FilaOriginal.Item("NElemento"), "", True)) & "'", "", DataViewRowState.CurrentRows)
                 dtPendientesCaja = DV.ToTable
                 If dtPendientesCaja.Rows.Count > 0 Then
                     FilaOriginal.Item("Pendiente") = CInt(ExtraeCampo(dtPendientesCaja.Rows(0).Item("Pendiente"), 0, True))

@@ -76,13 +76,15 @@ Partial Public Class frmProyectoImpresion
     End Sub
 
     Private Sub ComprobarNumSerieBultos(ByVal NColumna As Integer, ByVal NFila As Integer)
-        Dim NBulto, NLote, IDArtBulto As Integer
-        Dim Adjudicacion, NArticulo, NElemento As String
+        ' The text keys are escaped for the row filters below. The lot stays the text stored, so
+        ' "007", "" or "L1" still match themselves.
+        Dim NBulto, IDArtBulto As Integer
+        Dim Adjudicacion, NLote, NArticulo, NElemento As String
         NBulto = dgBultos.Item(cNBultoBultos.Name, NFila).Value
-        Adjudicacion = dgBultos.Item(cNAdjudicacionBultos.Name, NFila).Value
-        NLote = dgBultos.Item(cNLoteBultos.Name, NFila).Value
-        NArticulo = dgBultos.Item(cNArticuloBultos.Name, NFila).Value
-        NElemento = dgBultos.Item(cElementoBultos.Name, NFila).Value
+        Adjudicacion = SQLstr(dgBultos.Item(cNAdjudicacionBultos.Name, NFila).Value)
+        NLote = SQLstr(dgBultos.Item(cNLoteBultos.Name, NFila).Value)
+        NArticulo = SQLstr(dgBultos.Item(cNArticuloBultos.Name, NFila).Value)
+        NElemento = SQLstr(dgBultos.Item(cElementoBultos.Name, NFila).Value)
         IDArtBulto = dgBultos.Item(cIDBultos.Name, NFila).Value
         ' A serial containing '|' is rejected and cleared without touching the dataset. Otherwise
         ' it is trimmed first, so the duplicate check and the stored value both use the trimmed
@@ -173,7 +175,7 @@ Partial Public Class frmProyectoImpresion
                 ' Each pass removes SelectedItems(0) from the ListView, which shrinks the
                 ' selection, so the loop ends once every selected item is gone.
                 Do While lstArticulosPedido.SelectedItems.Count > 0
-                    Dim vista As New DataView(Aplicacion.dsProyecto.ElementosArticulosPedido, "NAdjudicacion='" & lstArticulosPedido.SelectedItems(0).SubItems(cAdjudicacion.Index).Text & "' AND NLote='" & lstArticulosPedido.SelectedItems(0).SubItems(cNLote.Index).Text & "' AND NArticulo='" & lstArticulosPedido.SelectedItems(0).SubItems(cNArticulo.Index).Text & "' AND NElemento='" & lstArticulosPedido.SelectedItems(0).SubItems(cNElementoPedido.Index).Text & "'", "", DataViewRowState.CurrentRows)
+                    Dim vista As New DataView(Aplicacion.dsProyecto.ElementosArticulosPedido, "NAdjudicacion='" & SQLstr(lstArticulosPedido.SelectedItems(0).SubItems(cAdjudicacion.Index).Text) & "' AND NLote='" & SQLstr(lstArticulosPedido.SelectedItems(0).SubItems(cNLote.Index).Text) & "' AND NArticulo='" & SQLstr(lstArticulosPedido.SelectedItems(0).SubItems(cNArticulo.Index).Text) & "' AND NElemento='" & SQLstr(lstArticulosPedido.SelectedItems(0).SubItems(cNElementoPedido.Index).Text) & "'", "", DataViewRowState.CurrentRows)
                     If vista.Count > 0 Then
                         ' The view is live, so removing a row drops it from vista and Count falls.
                         ' Every matching row is removed, including duplicates.
@@ -211,7 +213,7 @@ Partial Public Class frmProyectoImpresion
                 ' The filter reads the selected item's old values, so it has to run before the
                 ' ListView subitems are overwritten below. Only the first matching row is updated,
                 ' although deleting removes every match.
-                Dim vista As New DataView(Aplicacion.dsProyecto.ElementosArticulosPedido, "NAdjudicacion='" & lstArticulosPedido.SelectedItems(0).SubItems(cAdjudicacion.Index).Text & "' AND NLote='" & lstArticulosPedido.SelectedItems(0).SubItems(cNLote.Index).Text & "' AND NArticulo='" & lstArticulosPedido.SelectedItems(0).SubItems(cNArticulo.Index).Text & "' AND NElemento='" & lstArticulosPedido.SelectedItems(0).SubItems(cNElementoPedido.Index).Text & "'", "", DataViewRowState.CurrentRows)
+                Dim vista As New DataView(Aplicacion.dsProyecto.ElementosArticulosPedido, "NAdjudicacion='" & SQLstr(lstArticulosPedido.SelectedItems(0).SubItems(cAdjudicacion.Index).Text) & "' AND NLote='" & SQLstr(lstArticulosPedido.SelectedItems(0).SubItems(cNLote.Index).Text) & "' AND NArticulo='" & SQLstr(lstArticulosPedido.SelectedItems(0).SubItems(cNArticulo.Index).Text) & "' AND NElemento='" & SQLstr(lstArticulosPedido.SelectedItems(0).SubItems(cNElementoPedido.Index).Text) & "'", "", DataViewRowState.CurrentRows)
                 If vista.Count > 0 Then
                     Dim fila As DataRow = vista.Item(0).Row
                     fila.Item("NAdjudicacion") = añadirElemento.txtAdjudicacion.Text

@@ -110,6 +110,9 @@ Partial Public Class frmProyectoImpresion
                     ' WriteXml writes the whole DataSet, including the article and box tables
                     ' filled from the grids, not just the header row.
                     Aplicacion.dsProyecto.WriteXml(lblRutaProyecto.Text)
+                Else
+                    ' Nothing was written, so a closing form must not take the project as saved.
+                    Return False
                 End If
             Else
                 'El Proyecto no habia sido guardado. Se pide nombre para hacerlo
@@ -119,6 +122,8 @@ Partial Public Class frmProyectoImpresion
                     ' The path is stored so later saves overwrite this file after confirmation and
                     ' Cancel can reload from it.
                     lblRutaProyecto.Text = sfdGuardar.FileName
+                Else
+                    Return False
                 End If
             End If
             Return True
@@ -146,8 +151,9 @@ Partial Public Class frmProyectoImpresion
     End Sub
 
     Private Sub btnBuscar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBuscar.Click
-        ' Confirmation is asked only when the current project has a file path.
-        If lblRutaProyecto.Text <> "" Then
+        ' Confirmation is asked when the current project has a file path or, as btnNuevo checks,
+        ' holds rows.
+        If lblRutaProyecto.Text <> "" Or Aplicacion.dsProyecto.ArticulosCajasPalet.Rows.Count > 0 Or Aplicacion.dsProyecto.ElementosArticulosPedido.Rows.Count > 0 Then
             If MsgBox("¿Quiere abrir otro proyecto y cerrar el actual? (Los cambios no guardados se perderan)", MsgBoxStyle.YesNo) = vbNo Then
                 Exit Sub
             End If

@@ -63,13 +63,14 @@ Partial Public Class frmProyectoImpresion
                             End If
                         End If
                         If ExtraeCampo(oRow("NElemento"), "", True) <> "" Then
-                            If InStr(CadenaElementos, ExtraeCampo(oRow("NElemento"), "", True)) <= 0 Then
+                            ' Whole entries of the list are compared, so "2" is not found in "12".
+                            If InStr(", " & CadenaElementos & ", ", ", " & ExtraeCampo(oRow("NElemento"), "", True) & ", ") <= 0 Then
                                 CadenaElementos = CadenaElementos & IIf(CadenaElementos.Length > 0, ", ", "") & ExtraeCampo(oRow("NElemento"), "", True)
                             End If
                         End If
 
                         NumAdjudicacion = ExtraeCampo(oRow("NAdjudicacion"), "", True)
-                        NumLoteC = CInt(ExtraeCampo(oRow("NLote"), "", True))
+                        NumLoteC = CInt(ExtraeCampo(oRow("NLote"), 0, True))
                         NumArticulo = ExtraeCampo(oRow("NArticulo"), "", True)
                         NumElemento = ExtraeCampo(oRow("NElemento"), "", True)
                         Etiq += "#A#|" & NumAdjudicacion & "|" & NumLoteC & "|" & NumArticulo & "|" & NumElemento & vbCr
@@ -306,6 +307,7 @@ Partial Public Class frmProyectoImpresion
                     ' margin around the code.
                     If Origen > 5 Then Origen -= 5 Else Origen = 0
                     Dim DestRect As New Rectangle(Origen, Origen, iImagen1.Width - Origen, iImagen1.Height - Origen)
+                    DatamatrixBmap.Dispose()
                     DatamatrixBmap = New Bitmap(iImagen1, iImagen1.Width, iImagen1.Height)
 
                     ' The same margin is removed from every side. For example, a 400-pixel image
@@ -318,11 +320,13 @@ Partial Public Class frmProyectoImpresion
                     ' The source region starting at (Origen, Origen) is drawn unscaled, and
                     ' whatever falls outside DatamatrixBmap1 is clipped.
                     g1.DrawImage(DatamatrixBmap, 0, 0, DestRect, GraphicsUnit.Pixel)
+                    g1.Dispose()
                     iImagen1 = DatamatrixBmap1
 
                     Dim stream As New MemoryStream
                     iImagen1.Save(stream, Imaging.ImageFormat.Jpeg)
-                    Dim st(CInt(stream.Length)) As Byte
+                    DatamatrixBmap1.Dispose() : DatamatrixBmap.Dispose() : bBalanzas.Dispose()
+                    Dim st(CInt(stream.Length) - 1) As Byte
                     stream.Position = 0
                     stream.Read(st, 0, (System.Convert.ToInt32(stream.Length)))
 

@@ -108,6 +108,7 @@ Public Class frmPruebasEtiquetado
 
             If isready() = 0 Then
                 MsgBox("La impresora de etiquetas está apagada o no se han configurado correctamente las comunicaciones", MsgBoxStyle.Information)
+                closeport()
             Else
                 Dim ficheroorigen As New StreamReader(RutaEtiqueta)
                 Do
@@ -159,10 +160,15 @@ Public Class frmPruebasEtiquetado
         For I = 0 To Buf.GetLength(0) - 1
             Buf(I) = SerialPort1.ReadByte
         Next
-        ' This runs off the UI thread, so it only builds the string; Timer1 shows it.
-        VariableSerie = VariableSerie & ASCIIE_String(Buf)
-        ' A match needs the whole text received since the last Button3 click.
-        If CadenaActual = VariableSerie Then
+        ' This runs off the UI thread, so it only builds the string; Timer1 shows it. The lock
+        ' keeps a Button3 click from being lost between the read and the write.
+        SyncLock Me
+            VariableSerie = VariableSerie & ASCIIE_String(Buf)
+        End SyncLock
+        ' A match needs the whole text received since the last Button3 click. The scanner reads
+        ' the code with the header Button1 put before the data, which ExtraerDatosCodigo removes.
+        ' Text without that header gives "", which must not match before Button1 is clicked.
+        If CadenaActual <> "" AndAlso CadenaActual = ExtraerDatosCodigo(VariableSerie) Then
             MsgBox("Data Matrix Correcto", MsgBoxStyle.Information)
         End If
 
@@ -252,7 +258,7 @@ Public Class frmPruebasEtiquetado
 
         s.Save(mstream, System.Drawing.Imaging.ImageFormat.Jpeg)
 
-        ReDim ImagenDataMatrix(mstream.Length)
+        ReDim ImagenDataMatrix(mstream.Length - 1)
 
         ' Save leaves the stream at its end; without rewinding, Read copies nothing.
         mstream.Position = 0
@@ -271,6 +277,8 @@ Public Class frmPruebasEtiquetado
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         txtSerie.Text = ""
-        VariableSerie = ""
+        SyncLock Me
+            VariableSerie = ""
+        End SyncLock
     End Sub
 End Class

@@ -63,6 +63,22 @@ Public Class BultosTests
                                  End Sub)
     End Sub
 
+    ''' <summary>A serial typed in either view reaches its unit when the lot, as loaded from the serials file, is "007"
+    ''' or "L1".</summary>
+    <Theory>
+    <InlineData(False, 0, "007")>
+    <InlineData(False, 0, "L1")>
+    <InlineData(True, 3, "007")>
+    Public Sub ElNumSerieLlegaConUnLoteDeTexto(ByVal VistaPalets As Boolean, ByVal Fila As Integer, ByVal Lote As String)
+        Dim csv As String = Path.Combine(Path.GetTempPath(), "numserie_lote.csv")
+        File.WriteAllText(csv, File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Datos", "numserie.csv")).Replace(";ADJ1;1;", ";ADJ1;" & Lote & ";"), Encoding.Default)
+        Con(Function() EtiquetasTests.Cargar(csv, VistaPalets), Sub(f)
+                                                                    If VistaPalets Then f.btnDesplegarPalets.PerformClick()
+                                                                    Escribir(If(VistaPalets, f.dgPalets, f.dgBultos), Fila, If(VistaPalets, f.cNSerieArticuloPalets.Index, f.cNSerieBultos.Index), "sn9")
+                                                                    Assert.Equal(Lote, Etiquetado.Aplicacion.dsProyecto.ArticulosCajasPalet.Select("NSerie='sn9'").Single()("NLote"))
+                                                                End Sub)
+    End Sub
+
     <Theory>
     <InlineData("sn1", "El nº de serie especificado ya ha sido introducido")>
     <InlineData("s|2", "El nº de serie no puede contener caracteres especiales como el caracter '|'")>

@@ -8,19 +8,19 @@ Public Class EtiquetasTests
     ' Box 3 (pallet 2, box 1), with its "#CB#" length header, as GenerarEtiquetaBulto builds it.
     Private Const TextoBulto3 As String = "#CB#057#" & vbCr & "#G#|P01|EXP-1|A|1|1|1|77" & vbCr & "#A#|ADJ1|2|0034/B|E2" & vbCr & "1|SN004" & vbCr & "#F#" & vbCr
 
-    ''' <summary>Opens the project screen with the serials loaded; SinSerie is then taken out through a saved project.</summary>
-    Private Shared Function Cargar(ByVal Csv As String, ByVal VistaPalets As Boolean, Optional ByVal SinSerie As String = Nothing) As Etiquetado.frmProyectoImpresion
+    ''' <summary>Opens the project screen with the serials loaded; Cambio, if given, edits the XML of the saved project, which is then opened.</summary>
+    Friend Shared Function Cargar(ByVal Csv As String, ByVal VistaPalets As Boolean, Optional ByVal Cambio As Func(Of String, String) = Nothing) As Etiquetado.frmProyectoImpresion
         Dim f As Etiquetado.frmProyectoImpresion = Abrir("frmProyectoImpresion")
         f.btnNuevo.PerformClick()
         f.opModoAutomatico.PerformClick()
         Responder(Csv, DialogResult.OK, DialogResult.OK, DialogResult.OK)
         f.btnBuscarNumSerie.PerformClick()
-        If SinSerie IsNot Nothing Then
+        If Cambio IsNot Nothing Then
             Dim proyecto As String = Temporal("proyecto_sin_serie.xml")
             f.txtNombre.Text = "Etiquetas"
             Responder(proyecto)
             f.btnGuardar.PerformClick()
-            File.WriteAllText(proyecto, File.ReadAllText(proyecto).Replace("<NSerie>" & SinSerie & "</NSerie>", "<NSerie></NSerie>"))
+            File.WriteAllText(proyecto, Cambio(File.ReadAllText(proyecto)))
             Responder(DialogResult.Yes, proyecto)
             f.btnBuscar.PerformClick()
         End If
@@ -138,6 +138,26 @@ Public Class EtiquetasTests
              End Sub)
     End Sub
 
+    ''' <summary>The pallet label lists each element once, "2" beside "12", and takes a box row with no lot (a project
+    ''' file without NLote) as lot 0.</summary>
+    <Fact>
+    Public Sub LaEtiquetaDePaletListaCadaElementoAunSinLote()
+        Dim csvElementos As String = Temporal("numserie_elementos.csv")
+        Dim lineas() As String = File.ReadAllLines(Csv)
+        lineas(3) = lineas(3).Replace(";E1;", ";12;")
+        lineas(4) = lineas(4).Replace(";E1;", ";2;")
+        File.WriteAllLines(csvElementos, lineas, Encoding.Default)
+        Dim xml As String = Temporal("etiquetas_elementos.xml")
+        EnUI(Sub()
+                 Dim f = Cargar(csvElementos, True, Function(x) x.Replace("<NLote>1</NLote>", ""))
+                 f.dgPalets.Nodes(0).Selected = True
+                 Responder(Aceptar(), xml)
+                 f.btnGenerarXMLEtiquetasPalet.PerformClick()
+                 Cerrar(f)
+                 Assert.EndsWith(vbCrLf & "Elementos: 12, 2, E1", CStr(Assert.Single(Tabla(xml).Rows.Cast(Of DataRow))!Articulos))
+             End Sub)
+    End Sub
+
     ''' <summary>Box 2 of pallet 1 lacks its serial: every label path refuses, and nothing is printed.</summary>
     <Theory>
     <InlineData("palet", "palés")>
@@ -145,7 +165,7 @@ Public Class EtiquetasTests
     <InlineData("vista", "bultos")>
     Public Sub SinNumerosDeSerieNoHayEtiquetas(ByVal Desde As String, ByVal Que As String)
         EnUI(Sub()
-                 Dim f = Cargar(Csv, Desde <> "vista", "SN003")
+                 Dim f = Cargar(Csv, Desde <> "vista", Function(x) x.Replace("<NSerie>SN003</NSerie>", "<NSerie></NSerie>"))
                  Dim antes As Integer = Directory.GetFiles(Impresos).Length
                  Responder(DialogResult.OK)
                  Select Case Desde

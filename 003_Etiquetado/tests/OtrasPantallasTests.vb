@@ -8,6 +8,15 @@ Public Class OtrasPantallasTests
              End Sub)
     End Sub
 
+    ''' <summary>ItemCheck counts the checked nodes of the whole tree, children included.</summary>
+    <Fact>
+    Public Sub ItemCheckCuentaLosNodosMarcadosDeTodoElArbol()
+        Dim t As New TreeView
+        t.Nodes.Add("A").Nodes.Add("A1").Checked = True
+        t.Nodes.Add("B").Checked = True
+        Assert.Equal(2, Etiquetado.ModuloComun.ItemCheck(t))
+    End Sub
+
     ''' <summary>dlgAñadirArticulo lists the order (one entry per award, lot and article) and
     ''' refuses no selection, an article with nothing pending and a missing quantity.</summary>
     <Theory>

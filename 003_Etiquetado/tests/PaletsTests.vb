@@ -12,6 +12,16 @@ Public Class PaletsTests
                End Sub
     End Function
 
+    ''' <summary>Works dlgAñadirElementoPedido: award Adjudicacion, lot 3, article 0056/C Raton, element E3, 4 units, Pendiente pending.</summary>
+    Friend Shared Function ElementoPedido(ByVal Adjudicacion As String, ByVal Pendiente As String) As Action(Of Form)
+        Return Sub(d)
+                   Dim e As Etiquetado.dlgAñadirElementoPedido = CType(d, Etiquetado.dlgAñadirElementoPedido)
+                   e.txtAdjudicacion.Text = Adjudicacion : e.txtLote.Text = "3" : e.txtNArticulo.Text = "0056" : e.txtTipoArticulo.Text = "C"
+                   e.txtNomArticulo.Text = "Raton" : e.txtElemento.Text = "E3" : e.txtCantidad.Text = "4" : e.txtPendiente.Text = Pendiente
+                   e.btnAceptar.PerformClick()
+               End Sub
+    End Function
+
     ''' <summary>A new project in the given view with the test order (Monitor x3, Teclado x1) loaded.</summary>
     Friend Shared Function ConPedido(ByVal VistaPalets As Boolean) As Etiquetado.frmProyectoImpresion
         Dim f As Etiquetado.frmProyectoImpresion = Abrir("frmProyectoImpresion")
@@ -133,6 +143,28 @@ Public Class PaletsTests
                                      Assert.Equal(New String() {"3", "1"}, {Pendiente(f, 0), Pendiente(f, 1)})
                                      Assert.Equal(0, f.dgPalets.Rows.Count)
                                  End Sub)
+    End Sub
+
+    ''' <summary>Pallets of one box of one unit from a manual order element: a pending 0.25 fills no box, so adding stops
+    ''' with none; an apostrophe in the award reaches the dialog's list and the serials.</summary>
+    <Theory>
+    <InlineData("ADJ9", "0.25", 0)>
+    <InlineData("O'ADJ9", "2", 2)>
+    Public Sub AñadePaletsDeUnElementoManual(ByVal Adjudicacion As String, ByVal Pendiente As String, ByVal Palets As Integer)
+        Con(Function() Abrir("frmProyectoImpresion"), Sub(f)
+                                                          f.btnNuevo.PerformClick()
+                                                          f.opModoManual.PerformClick()
+                                                          f.opVistaPalets.Checked = True
+                                                          Responder(ElementoPedido(Adjudicacion, Pendiente))
+                                                          f.btnAñadirElementoPedido.PerformClick()
+                                                          Responder(TipoBulto(0, "1", "1"))
+                                                          f.btnAñadirPalets.PerformClick()
+                                                          Assert.Equal(Palets, f.dgPalets.Nodes.Count)
+                                                          If Palets = 0 Then Exit Sub
+                                                          f.btnDesplegarPalets.PerformClick()
+                                                          Escribir(f.dgPalets, 3, f.cNSerieArticuloPalets.Index, "sn1")
+                                                          Assert.Equal(Adjudicacion, Etiquetado.Aplicacion.dsProyecto.ArticulosCajasPalet.Select("NSerie='sn1'").Single()("NAdjudicacion"))
+                                                      End Sub)
     End Sub
 
     <Theory>

@@ -40,7 +40,8 @@ Public Module Pantalla
                             hecho.Set()
                         End Try
                     End Sub)
-        hecho.WaitOne()
+        ' A screen that never returns fails its test instead of holding up the whole run.
+        If Not hecho.WaitOne(TimeSpan.FromMinutes(2)) Then Throw New TimeoutException("The screen did not return in two minutes")
         If fallo IsNot Nothing Then Throw New Exception(fallo.ToString(), fallo)
     End Sub
 

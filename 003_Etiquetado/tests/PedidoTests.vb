@@ -89,21 +89,18 @@ Public Class PedidoTests
     End Sub
 
     ''' <summary>What the element dialog accepts reaches the list, the project table and the
-    ''' colour; modify and delete act on the selected element.</summary>
-    <Fact>
-    Public Sub AñadeModificaYEliminaElementosDelPedido()
+    ''' colour; modify and delete act on the selected element, an apostrophe in its text too.</summary>
+    <Theory>
+    <InlineData("ADJ2")>
+    <InlineData("O'ADJ2")>
+    Public Sub AñadeModificaYEliminaElementosDelPedido(ByVal Adjudicacion As String)
         EnUI(Sub()
                  Dim f As Etiquetado.frmProyectoImpresion = Nuevo()
                  f.opModoManual.PerformClick()
-                 Responder(New Action(Of Form)(Sub(d)
-                                                   Dim e As Etiquetado.dlgAñadirElementoPedido = CType(d, Etiquetado.dlgAñadirElementoPedido)
-                                                   e.txtAdjudicacion.Text = "ADJ2" : e.txtLote.Text = "3" : e.txtNArticulo.Text = "0056" : e.txtTipoArticulo.Text = "C"
-                                                   e.txtNomArticulo.Text = "Raton" : e.txtElemento.Text = "E3" : e.txtCantidad.Text = "4" : e.txtPendiente.Text = "2"
-                                                   e.btnAceptar.PerformClick()
-                                               End Sub))
+                 Responder(ElementoPedido(Adjudicacion, "2"))
                  f.btnAñadirElementoPedido.PerformClick()
                  Dim it As ListViewItem = f.lstArticulosPedido.Items(0)
-                 Assert.Equal(New String() {"ADJ2", "3", "0056/C", "Raton", "E3", "4", "2"}, (From s As ListViewItem.ListViewSubItem In it.SubItems Select s.Text).ToArray())
+                 Assert.Equal(New String() {Adjudicacion, "3", "0056/C", "Raton", "E3", "4", "2"}, (From s As ListViewItem.ListViewSubItem In it.SubItems Select s.Text).ToArray())
                  Assert.Equal(Color.LightYellow, it.BackColor)
                  it.Selected = True
                  Dim visto As String = ""

@@ -15,6 +15,11 @@ Public Class ProyectoTests
                  f.txtReferencia.Text = "REF1"
                  Responder(Pedido)
                  f.btnBuscarPedido.PerformClick()
+                 ' Opening another project over the unsaved order asks first; No keeps it.
+                 Responder(DialogResult.No)
+                 f.btnBuscar.PerformClick()
+                 Assert.Equal(New String() {"¿Quiere abrir otro proyecto y cerrar el actual? (Los cambios no guardados se perderan)"}, Avisos.ToArray())
+                 Assert.Equal(2, f.lstArticulosPedido.Items.Count)
                  Responder(ruta)
                  f.btnGuardar.PerformClick()
                  Assert.Equal(0, Pendientes)
@@ -48,11 +53,13 @@ Public Class ProyectoTests
     End Sub
 
     ''' <summary>Closing a project with an order asks to save: Cancel keeps the screen open, No
-    ''' closes it, Yes saves (asking for the file) and closes.</summary>
+    ''' closes it, Yes saves (asking for the file) and closes; Yes with the file dialog cancelled
+    ''' saves nothing and keeps the screen open.</summary>
     <Theory>
     <InlineData(DialogResult.Cancel, False, False)>
     <InlineData(DialogResult.No, True, False)>
     <InlineData(DialogResult.Yes, True, True)>
+    <InlineData(DialogResult.Yes, False, False)>
     Public Sub CerrarPreguntaSiGuardar(ByVal Respuesta As DialogResult, ByVal Cierra As Boolean, ByVal Guarda As Boolean)
         Dim ruta As String = Path.Combine(Path.GetTempPath(), "proyecto_cerrar.xml")
         If File.Exists(ruta) Then File.Delete(ruta)
@@ -62,7 +69,7 @@ Public Class ProyectoTests
                  f.txtNombre.Text = "Cerrar"
                  Responder(Pedido)
                  f.btnBuscarPedido.PerformClick()
-                 Responder(Respuesta, ruta)
+                 Responder(Respuesta, If(Guarda, CObj(ruta), DialogResult.Cancel))
                  f.btnCerrar.PerformClick()
                  Assert.Equal("¿Quiere guardar el proyecto actual?", Avisos(0))
                  Assert.Equal(Cierra, f.IsDisposed)

@@ -104,8 +104,10 @@ Public Class PruebasTests
                  f.Button3.PerformClick()
                  Assert.Equal("", f.txtSerie.Text)
              End Sub)
-        ' The compressed text in two reads: the match needs all that came since Button3.
-        Dim comprimido() As Byte = New Etiquetado.GZIP2().CompressByte(Text.Encoding.ASCII.GetBytes(Texto))
+        ' The PDF417 code as the scanner reads it, header and compressed text, in two reads: the match needs
+        ' all that came since Button3.
+        Dim datos() As Byte = New Etiquetado.GZIP2().CompressByte(Text.Encoding.ASCII.GetBytes(Texto))
+        Dim comprimido() As Byte = Text.Encoding.ASCII.GetBytes("#CAB#" & datos.Length & "#" & vbCr).Concat(datos).ToArray()
         Escanear(f, comprimido.Take(10).ToArray())
         Assert.Empty(Avisos)
         EnUI(Sub() Responder(DialogResult.OK))

@@ -187,7 +187,10 @@ namespace Barcodes.DataMatrix
 
         public void EndInit()
         {
+            PreferredFormats f = m_encoder.MatrixFormat;
             m_encoder.FreezeEncode = false;
+            if (f != m_encoder.MatrixFormat)
+                OnMatrixFormatChanged();
         }
 
         #endregion
@@ -638,6 +641,8 @@ namespace Barcodes.DataMatrix
             {
                 if (m_encoder.FreezeEncode != value)
                 {
+                    PreferredFormats f = m_encoder.MatrixFormat;
+
                     OnFreezeEncodeChanged();
                     
                     m_encoder.FreezeEncode = value;
@@ -645,6 +650,12 @@ namespace Barcodes.DataMatrix
                     if (!value)
                     {
                         this.Invalidate();
+                    }
+
+                    // Lifting the freeze encodes what was set meanwhile, which can change the size.
+                    if (f != m_encoder.MatrixFormat)
+                    {
+                        OnMatrixFormatChanged();
                     }
                 }
             }
