@@ -7,17 +7,17 @@ using Microsoft.Win32;
 namespace Barcodes.Internal
 {
     /// <summary>
-    /// One placed codeword. Flag marks whether it carries data or error correction.
+    /// One placed codeword. IsDataCodeword marks whether it carries data or error correction.
     /// </summary>
     class ModuleCell
     {
         public Byte Value;
-        public bool Flag;
+        public bool IsDataCodeword;
 
-        public ModuleCell(Byte codeword, bool _bIsDataCodeword)
+        public ModuleCell(Byte codeword, bool isDataCodeword)
         {
             Value = codeword;
-            Flag = _bIsDataCodeword;
+            IsDataCodeword = isDataCodeword;
         }
     };
 
@@ -35,13 +35,13 @@ namespace Barcodes.Internal
         
         internal partial class RowHandle
         {
-            private Int32 b_number;
-            private ModuleMatrix pl;
+            private Int32 rowIndex;
+            private ModuleMatrix matrix;
 
-            public RowHandle(Int32 ridx, ModuleMatrix pPlacement)
+            public RowHandle(Int32 rowIndex, ModuleMatrix matrix)
             {
-                b_number = ridx;
-                pl = pPlacement;
+                this.rowIndex = rowIndex;
+                this.matrix = matrix;
             }
         };
 
@@ -163,15 +163,15 @@ namespace Barcodes.Internal
         /// </summary>
         public GaloisField(UInt16 npar)
         {
-            InitGFI(npar);
-            InitGen();
+            InitTables(npar);
+            InitGenerator();
         }
 
         private UInt16 m_NumCorrCodewords = 4;
-        private UInt16 gfrootpol = 8;
-        private int[] cgfpoly = new int[280];
-        private int[] cmulpoly = new int[512];
-        private int[] gflog = new int[256];
-        private int[] gfexp = new int[140];
+        private UInt16 symbolBits = 8;
+        private int[] generator = new int[280];
+        private int[] antilog = new int[512];
+        private int[] log = new int[256];
+        private int[] generatorLog = new int[140];
     }
 }

@@ -9,19 +9,19 @@ namespace Barcodes.Internal
     partial class GaloisField
     {
         /// <summary>
-        /// Builds the antilog table (cmulpoly, doubled so sums of logs need no modulo) and the log
-        /// table (gflog) of the field with 2^gfrootpol elements.
+        /// Builds the antilog table (doubled so sums of logs need no modulo) and the log table of
+        /// the field with 2^symbolBits elements.
         /// </summary>
-        private void InitGFI(UInt16 npar)
+        private void InitTables(UInt16 npar)
         {
             m_NumCorrCodewords = npar;
-            int size = 1 << gfrootpol;
+            int size = 1 << symbolBits;
             int v = 1;
             for (int i = 0; i < size - 1; i++)
             {
-                cmulpoly[i] = v;
-                cmulpoly[i + size - 1] = v;
-                gflog[v] = i;
+                antilog[i] = v;
+                antilog[i + size - 1] = v;
+                log[v] = i;
                 v <<= 1;
                 if (v >= size)
                     v ^= 0x12D;
@@ -29,29 +29,29 @@ namespace Barcodes.Internal
         }
 
         /// <summary>
-        /// Builds the generator polynomial (x + a^1)...(x + a^n): cgfpoly holds its coefficients,
-        /// lowest degree first, and gfexp their logs.
+        /// Builds the generator polynomial (x + a^1)...(x + a^n): generator holds its coefficients,
+        /// lowest degree first, and generatorLog their logs.
         /// </summary>
-        private void InitGen()
+        private void InitGenerator()
         {
             int n = m_NumCorrCodewords;
-            cgfpoly[0] = 1;
+            generator[0] = 1;
             for (int i = 1; i <= n; i++)
             {
-                cgfpoly[i] = cgfpoly[i - 1];
+                generator[i] = generator[i - 1];
                 for (int j = i - 1; j > 0; j--)
-                    cgfpoly[j] = cgfpoly[j - 1] ^ Mul(cgfpoly[j], cmulpoly[i]);
-                cgfpoly[0] = Mul(cgfpoly[0], cmulpoly[i]);
+                    generator[j] = generator[j - 1] ^ Mul(generator[j], antilog[i]);
+                generator[0] = Mul(generator[0], antilog[i]);
             }
             for (int i = 0; i <= n; i++)
-                gfexp[i] = gflog[cgfpoly[i]];
+                generatorLog[i] = log[generator[i]];
         }
 
         private int Mul(int a, int b)
         {
             if (a == 0 || b == 0)
                 return 0;
-            return cmulpoly[gflog[a] + gflog[b]];
+            return antilog[log[a] + log[b]];
         }
 
         /// <summary>
@@ -66,8 +66,8 @@ namespace Barcodes.Internal
             {
                 int fb = d ^ ecc[0];
                 for (int k = 0; k < n - 1; k++)
-                    ecc[k] = (byte)(ecc[k + 1] ^ (fb == 0 ? 0 : cmulpoly[gflog[fb] + gfexp[n - 1 - k]]));
-                ecc[n - 1] = (byte)(fb == 0 ? 0 : cmulpoly[gflog[fb] + gfexp[0]]);
+                    ecc[k] = (byte)(ecc[k + 1] ^ (fb == 0 ? 0 : antilog[log[fb] + generatorLog[n - 1 - k]]));
+                ecc[n - 1] = (byte)(fb == 0 ? 0 : antilog[log[fb] + generatorLog[0]]);
             }
             return ecc;
         }

@@ -13,8 +13,8 @@ namespace Barcodes.Internal
         {
             public Int32 this[Int32 col]
             {
-                get { return pl.Modules[b_number * pl.Columns + col]; }
-                set { pl.Modules[b_number * pl.Columns + col] = value; }
+                get { return matrix.Modules[rowIndex * matrix.Columns + col]; }
+                set { matrix.Modules[rowIndex * matrix.Columns + col] = value; }
             }
         }
 
