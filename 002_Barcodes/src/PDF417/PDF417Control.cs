@@ -57,7 +57,7 @@ namespace  Barcodes.PDF417
 			
 			// Runs before base.OnPaint so that Paint event handlers draw on top of the symbol
 			// rather than under it.
-			renderer.ex(pe.Graphics, base.ClientRectangle);
+			renderer.Paint(pe.Graphics, base.ClientRectangle);
 			base.OnPaint(pe);
 		}
 
@@ -662,17 +662,17 @@ namespace  Barcodes.PDF417
 		{
 			get
 			{
-				return renderer.jw;
+				return renderer.DataToEncode;
 			}
 			set
 			{
 				// Strings compare by value, so setting the same text again raises no event and
 				// causes no repaint. Null and an empty string count as different.
-				if (renderer.jw != value)
+				if (renderer.DataToEncode != value)
 				{
 					// Event first, value second: handlers observe the previous data.
 					this.OnDataToEncodeChanged();
-					renderer.jw = value;
+					renderer.DataToEncode = value;
 					Invalidate();
 				}
 			}
@@ -683,14 +683,14 @@ namespace  Barcodes.PDF417
 		{
 			get
 			{
-				return renderer.jx;
+				return renderer.CompactionMode;
 			}
 			set
 			{
-				if (renderer.jx != value)
+				if (renderer.CompactionMode != value)
 				{
 					this.OnCompactionModeChanged();
-					renderer.jx = value;
+					renderer.CompactionMode = value;
 					Invalidate();
 				}
 			}
@@ -701,16 +701,16 @@ namespace  Barcodes.PDF417
 		{
 			get
 			{
-				return renderer.jy;
+				return renderer.ErrorCorrectionLevel;
 			}
 			set
 			{
 				// Only a real change raises ErrorCorrectionLevelChanged and repaints. Setting the
 				// current level again does nothing.
-				if (renderer.jy != value)
+				if (renderer.ErrorCorrectionLevel != value)
 				{
 					this.OnErrorCorrectionLevelChanged();
-					renderer.jy = value;
+					renderer.ErrorCorrectionLevel = value;
 					Invalidate();
 				}
 			}
@@ -721,16 +721,16 @@ namespace  Barcodes.PDF417
 		{
 			get
 			{
-				return renderer.jz;
+				return renderer.DataColumns;
 			}
 			set
 			{
 				// No range check is made here. Any int, including zero or a negative number, is
 				// passed straight to the renderer.
-				if (renderer.jz != value)
+				if (renderer.DataColumns != value)
 				{
 					this.OnDataColumnsChanged();
-					renderer.jz = value;
+					renderer.DataColumns = value;
 					Invalidate();
 				}
 			}
@@ -741,16 +741,16 @@ namespace  Barcodes.PDF417
 		{
 			get
 			{
-				return renderer.ka;
+				return renderer.DataRows;
 			}
 			set
 			{
 				// No range check is made here either. Whatever the renderer does with an
 				// out-of-range row count shows up at the next paint.
-				if (renderer.ka != value)
+				if (renderer.DataRows != value)
 				{
 					this.OnDataRowsChanged();
-					renderer.ka = value;
+					renderer.DataRows = value;
 					Invalidate();
 				}
 			}
@@ -761,14 +761,14 @@ namespace  Barcodes.PDF417
 		{
 			get
 			{
-				return renderer.kb;
+				return renderer.CompactPDF;
 			}
 			set
 			{
-				if (renderer.kb != value)
+				if (renderer.CompactPDF != value)
 				{
 					this.OnCompactPDFChanged();
-					renderer.kb = value;
+					renderer.CompactPDF = value;
 					Invalidate();
 				}
 			}
@@ -779,14 +779,14 @@ namespace  Barcodes.PDF417
 		{
 			get
 			{
-				return renderer.kc;
+				return renderer.QuietZone;
 			}
 			set
 			{
-				if (renderer.kc != value)
+				if (renderer.QuietZone != value)
 				{
 					this.OnQuietZoneChanged();
-					renderer.kc = value;
+					renderer.QuietZone = value;
 					Invalidate();
 				}
 			}
@@ -797,16 +797,16 @@ namespace  Barcodes.PDF417
 		{
 			get
 			{
-				return renderer.kd;
+				return renderer.Y2XRatio;
 			}
 			set
 			{
 				// Exact double comparison. 0.1 + 0.2 is not equal to 0.3, so a computed value that
 				// should match can still raise the event and repaint.
-				if (renderer.kd != value)
+				if (renderer.Y2XRatio != value)
 				{
 					this.OnY2XRatioChanged();
-					renderer.kd = value;
+					renderer.Y2XRatio = value;
 					Invalidate();
 				}
 			}
@@ -817,14 +817,14 @@ namespace  Barcodes.PDF417
 		{
 			get
 			{
-				return renderer.ke;
+				return renderer.Orientation;
 			}
 			set
 			{
-				if (renderer.ke != value)
+				if (renderer.Orientation != value)
 				{
 					this.OnOrientationChanged();
-					renderer.ke = value;
+					renderer.Orientation = value;
 					Invalidate();
 				}
 			}
@@ -835,15 +835,15 @@ namespace  Barcodes.PDF417
 		{
 			get
 			{
-				return renderer.kf;
+				return renderer.Transparent;
 			}
 			set
 			{
-				if (renderer.kf != value)
+				if (renderer.Transparent != value)
 				{
 					// Changing Transparent raises the event and then repaints.
 					this.OnTransparentChanged();
-					renderer.kf = value;
+					renderer.Transparent = value;
 					Invalidate();
 				}
 			}
@@ -858,15 +858,15 @@ namespace  Barcodes.PDF417
 		{  
 			get
 			{
-				return renderer.kg;
+				return renderer.BackColor;
 			}
 			set
 			{
 				// No BackColorChanged event is raised from this check, unlike the other symbol
 				// settings. The base setter may still raise the standard Control event.
-				if (renderer.kg != value)
+				if (renderer.BackColor != value)
 				{
-					renderer.kg = value;
+					renderer.BackColor = value;
 					// Keeps the base Control colour in step with the renderer, so inherited
 					// behaviour such as child controls using the parent's colour stays consistent.
 					base.BackColor = value;
@@ -884,15 +884,15 @@ namespace  Barcodes.PDF417
 		{  
 			get
 			{
-				return renderer.kh;
+				return renderer.ForeColor;
 			}
 			set
 			{
-				if (renderer.kh != value)
+				if (renderer.ForeColor != value)
 				{
 					// The renderer is updated before base.ForeColor, so any handler fired by the
 					// base setter already sees the new renderer colour.
-					renderer.kh = value;
+					renderer.ForeColor = value;
 					base.ForeColor = value;
 					Invalidate();
 				}
@@ -905,16 +905,16 @@ namespace  Barcodes.PDF417
 		{
 			get
 			{
-				return renderer.ki;
+				return renderer.AlignH;
 			}
 			set
 			{
 				// Orientation and alignment both only change placement within the client
 				// rectangle, but they still need a repaint.
-				if (renderer.ki != value)
+				if (renderer.AlignH != value)
 				{
 					this.OnAlignHChanged();
-					renderer.ki = value;
+					renderer.AlignH = value;
 					Invalidate();
 				}
 			}
@@ -925,14 +925,14 @@ namespace  Barcodes.PDF417
 		{
 			get
 			{
-				return renderer.kj;
+				return renderer.AlignV;
 			}
 			set
 			{
-				if (renderer.kj != value)
+				if (renderer.AlignV != value)
 				{
 					this.OnAlignVChanged();
-					renderer.kj = value;
+					renderer.AlignV = value;
 					Invalidate();
 				}
 			}
@@ -944,16 +944,16 @@ namespace  Barcodes.PDF417
 		{
 			get
 			{
-				return renderer.kk;
+				return renderer.MacroPDF;
 			}
 			set
 			{
 				// Turning MacroPDF on or off repaints the symbol at once. The segment fields below
 				// are kept whether or not it is on.
-				if (renderer.kk != value)
+				if (renderer.MacroPDF != value)
 				{
 					this.OnMacroPDFChanged();
-					renderer.kk = value;
+					renderer.MacroPDF = value;
 					Invalidate();
 				}
 			}
@@ -964,16 +964,16 @@ namespace  Barcodes.PDF417
 		{
 			get
 			{
-				return renderer.kl;
+				return renderer.MacroPDFSegmentCount;
 			}
 			set
 			{
 				// No check against MacroPDFSegmentIdx is made here. A count that is lower than the
 				// index is accepted.
-				if (renderer.kl != value)
+				if (renderer.MacroPDFSegmentCount != value)
 				{
 					this.OnMacroPDFSegmentCountChanged();
-					renderer.kl = value;
+					renderer.MacroPDFSegmentCount = value;
 					Invalidate();
 				}
 			}
@@ -984,16 +984,16 @@ namespace  Barcodes.PDF417
 		{
 			get
 			{
-				return renderer.km;
+				return renderer.MacroPDFSegmentIdx;
 			}
 			set
 			{
 				// Stored as given. Validating it against MacroPDFSegmentCount is left to the
 				// renderer.
-				if (renderer.km != value)
+				if (renderer.MacroPDFSegmentIdx != value)
 				{
 					this.OnMacroPDFSegmentIdxChanged();
-					renderer.km = value;
+					renderer.MacroPDFSegmentIdx = value;
 					Invalidate();
 				}
 			}
@@ -1004,16 +1004,16 @@ namespace  Barcodes.PDF417
 		{
 			get
 			{
-				return renderer.kn;
+				return renderer.MacroPDFFileID;
 			}
 			set
 			{
 				// Strings compare by value. A null and an empty identifier are treated as
 				// different values.
-				if (renderer.kn != value)
+				if (renderer.MacroPDFFileID != value)
 				{
 					this.OnMacroPDFFileIDChanged();
-					renderer.kn = value;
+					renderer.MacroPDFFileID = value;
 					Invalidate();
 				}
 			}
@@ -1024,14 +1024,14 @@ namespace  Barcodes.PDF417
 		{
 			get
 			{
-				return renderer.ko;
+				return renderer.MacroPDFFileName;
 			}
 			set
 			{
-				if (renderer.ko != value)
+				if (renderer.MacroPDFFileName != value)
 				{
 					this.OnMacroPDFFileNameChanged();
-					renderer.ko = value;
+					renderer.MacroPDFFileName = value;
 					Invalidate();
 				}
 			}
@@ -1042,14 +1042,14 @@ namespace  Barcodes.PDF417
 		{
 			get
 			{
-				return renderer.kp;
+				return renderer.MacroPDFTimeStamp;
 			}
 			set
 			{
-				if (renderer.kp != value)
+				if (renderer.MacroPDFTimeStamp != value)
 				{
 					this.OnMacroPDFTimeStampChanged();
-					renderer.kp = value;
+					renderer.MacroPDFTimeStamp = value;
 					Invalidate();
 				}
 			}
@@ -1060,14 +1060,14 @@ namespace  Barcodes.PDF417
 		{
 			get
 			{
-				return renderer.kq;
+				return renderer.MacroPDFSender;
 			}
 			set
 			{
-				if (renderer.kq != value)
+				if (renderer.MacroPDFSender != value)
 				{
 					this.OnMacroPDFSenderChanged();
-					renderer.kq = value;
+					renderer.MacroPDFSender = value;
 					Invalidate();
 				}
 			}
@@ -1078,14 +1078,14 @@ namespace  Barcodes.PDF417
 		{
 			get
 			{
-				return renderer.kr;
+				return renderer.MacroPDFAddressee;
 			}
 			set
 			{
-				if (renderer.kr != value)
+				if (renderer.MacroPDFAddressee != value)
 				{
 					this.OnMacroPDFAddresseeChanged();
-					renderer.kr = value;
+					renderer.MacroPDFAddressee = value;
 					Invalidate();
 				}
 			}
@@ -1096,15 +1096,15 @@ namespace  Barcodes.PDF417
 		{
 			get
 			{
-				return renderer.ks;
+				return renderer.MacroPDFFileSize;
 			}
 			set
 			{
 				// Stored as a 32-bit int, so any size above int.MaxValue cannot be represented.
-				if (renderer.ks != value)
+				if (renderer.MacroPDFFileSize != value)
 				{
 					this.OnMacroPDFFileSizeChanged();
-					renderer.ks = value;
+					renderer.MacroPDFFileSize = value;
 					Invalidate();
 				}
 			}
@@ -1115,14 +1115,14 @@ namespace  Barcodes.PDF417
 		{
 			get
 			{
-				return renderer.kt;
+				return renderer.MacroPDFChecksum;
 			}
 			set
 			{
-				if (renderer.kt != value)
+				if (renderer.MacroPDFChecksum != value)
 				{
 					this.OnMacroPDFChecksumChanged();
-					renderer.kt = value;
+					renderer.MacroPDFChecksum = value;
 					Invalidate();
 				}
 			}
@@ -1135,15 +1135,15 @@ namespace  Barcodes.PDF417
 		{
 			get
 			{
-				return renderer.ku;
+				return renderer.JPEGQuality;
 			}
 			set
 			{
 				// No Invalidate call: the quality setting does not change what is shown on screen.
-				if (renderer.ku != value)
+				if (renderer.JPEGQuality != value)
 				{
 					this.OnJPEGQualityChanged();
-					renderer.ku = value;
+					renderer.JPEGQuality = value;
 				}
 			}
 		}
@@ -1153,16 +1153,16 @@ namespace  Barcodes.PDF417
 		{
 			get
 			{
-				return renderer.kv;
+				return renderer.FreezeEncode;
 			}
 			set
 			{
 				// Repaints only when freezing is turned off, so the symbol picks up settings
 				// changed while frozen. Turning it on leaves the current image as it is.
-				if (renderer.kv != value)
+				if (renderer.FreezeEncode != value)
 				{
 					this.OnFreezeEncodeChanged();
-					renderer.kv = value;
+					renderer.FreezeEncode = value;
 					if (!value) Invalidate();
 				}
 			}
@@ -1176,7 +1176,7 @@ namespace  Barcodes.PDF417
 		/// </summary>
 		public ErrorCodes SaveToImageFile(double cx, double cy, string sFileName, int lRes, Dimensions dm)		
 		{
-			return renderer.ep(cx, cy, sFileName, lRes, dm);
+			return renderer.SaveToImageFile(cx, cy, sFileName, lRes, dm);
 		}
 
 		/// <summary>
@@ -1184,7 +1184,7 @@ namespace  Barcodes.PDF417
 		/// </summary>
 		public ErrorCodes CopyToClipboard(int cx, int cy)
 		{
-			return renderer.eq(cx, cy);
+			return renderer.CopyToClipboard(cx, cy);
 		}
 
 		/// <summary>
@@ -1192,14 +1192,14 @@ namespace  Barcodes.PDF417
 		/// </summary>
 		public ErrorCodes DrawPDF417ToSize(double x, double y, double cx, double cy, Dimensions dm, IntPtr hDC)
 		{
-			return renderer.er(x, y, cx, cy, dm, hDC);
+			return renderer.DrawPDF417ToSize(x, y, cx, cy, dm, hDC);
 		}
 		/// <summary>
 		/// Same as the handle overload, but draws onto a Graphics object the caller owns.
 		/// </summary>
 		public ErrorCodes DrawPDF417ToSize(double x, double y, double cx, double cy, Dimensions dm, Graphics gr)
 		{
-			return renderer.er(x, y, cx, cy, dm, gr);
+			return renderer.DrawPDF417ToSize(x, y, cx, cy, dm, gr);
 		}
 
 		/// <summary>
@@ -1208,7 +1208,7 @@ namespace  Barcodes.PDF417
 		/// </summary>
 		public ErrorCodes GetPDF417Size(double xDim, int xRes, int yRes, Dimensions dmIn, Dimensions dmOut, out double width, out double height)
 		{
-			return renderer.hd(xDim, xRes, yRes, dmIn, dmOut, out width, out height);
+			return renderer.GetPDF417Size(xDim, xRes, yRes, dmIn, dmOut, out width, out height);
 		}
 
 		public string About()
@@ -1221,7 +1221,7 @@ namespace  Barcodes.PDF417
 		/// </summary>
 		public string GetErrorMessage(ErrorCodes errCode)
 		{
-			return renderer.ey(errCode);
+			return renderer.GetErrorMessage(errCode);
 		}
 	}
 }

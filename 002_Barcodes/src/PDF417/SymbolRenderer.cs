@@ -18,38 +18,38 @@ namespace Barcodes.PDF417
 	/// </summary>
 	internal class SymbolRenderer
 	{
-		internal string jw = "";
-		internal CompactionModes jx;
-		internal ErrorCorrectionLevels jy = ErrorCorrectionLevels.eclAuto;
-		internal int jz;
-		internal int ka;
-		internal bool kb;
-		internal bool kc = true;
-		internal double kd = 3;
-		internal Orientations ke;
-		internal bool kf;
-		internal Color kg = Color.White;
-		internal Color kh = Color.Black;
-		internal HorizontalAlignment ki;
-		internal VerticalAlignment kj;
-		internal bool kk;
-		internal int kl = 1;
-		internal int km;
-		internal string kn = "";
-		internal string ko = "";
-		internal string kp = "";
-		internal string kq = "";
-		internal string kr = "";
-		internal int ks = -1;
-		internal int kt = -1;
-		internal int ku = 100;
+		internal string DataToEncode = "";
+		internal CompactionModes CompactionMode;
+		internal ErrorCorrectionLevels ErrorCorrectionLevel = ErrorCorrectionLevels.eclAuto;
+		internal int DataColumns;
+		internal int DataRows;
+		internal bool CompactPDF;
+		internal bool QuietZone = true;
+		internal double Y2XRatio = 3;
+		internal Orientations Orientation;
+		internal bool Transparent;
+		internal Color BackColor = Color.White;
+		internal Color ForeColor = Color.Black;
+		internal HorizontalAlignment AlignH;
+		internal VerticalAlignment AlignV;
+		internal bool MacroPDF;
+		internal int MacroPDFSegmentCount = 1;
+		internal int MacroPDFSegmentIdx;
+		internal string MacroPDFFileID = "";
+		internal string MacroPDFFileName = "";
+		internal string MacroPDFTimeStamp = "";
+		internal string MacroPDFSender = "";
+		internal string MacroPDFAddressee = "";
+		internal int MacroPDFFileSize = -1;
+		internal int MacroPDFChecksum = -1;
+		internal int JPEGQuality = 100;
 		private bool frozen;
 
 		/// <summary>
-		/// FreezeEncode. Setting it encodes the settings of that moment, and that symbol stands
-		/// until it is lifted.
+		/// Setting it encodes the settings of that moment, and that symbol stands until it is
+		/// lifted.
 		/// </summary>
-		internal bool kv
+		internal bool FreezeEncode
 		{
 			get { return frozen; }
 			set { if (value) Encode(); frozen = value; }
@@ -69,8 +69,8 @@ namespace Barcodes.PDF417
 		/// </summary>
 		private ErrorCodes Encode()
 		{
-			string key = string.Join("\u0001", new object[] { jw, jx, jy, jz, ka, kb, kk, kl, km, kn, ko, kp, kq, kr, ks, kt });
-			if (kv || key == encodedKey)
+			string key = string.Join("\u0001", new object[] { DataToEncode, CompactionMode, ErrorCorrectionLevel, DataColumns, DataRows, CompactPDF, MacroPDF, MacroPDFSegmentCount, MacroPDFSegmentIdx, MacroPDFFileID, MacroPDFFileName, MacroPDFTimeStamp, MacroPDFSender, MacroPDFAddressee, MacroPDFFileSize, MacroPDFChecksum });
+			if (FreezeEncode || key == encodedKey)
 				return status;
 			encodedKey = key;
 			matrix = null;
@@ -93,7 +93,7 @@ namespace Barcodes.PDF417
 			m = null;
 			// "~x" and two hex digits is that byte; every other character is its Latin-1 byte.
 			StringBuilder data = new StringBuilder();
-			string s = jw ?? "";
+			string s = DataToEncode ?? "";
 			for (int i = 0; i < s.Length; i++)
 			{
 				if (s[i] == '~' && i + 3 < s.Length && s[i + 1] == 'x' && Uri.IsHexDigit(s[i + 2]) && Uri.IsHexDigit(s[i + 3]))
@@ -109,76 +109,76 @@ namespace Barcodes.PDF417
 			string text = data.ToString();
 			if (text.Length == 0)
 				return ErrorCodes.EC_INVALIDDATATOENCODE;
-			if (jx == CompactionModes.cmText && !IsText(text))
+			if (CompactionMode == CompactionModes.cmText && !IsText(text))
 				return ErrorCodes.EC_INVALIDDATAFORTEXT;
-			if (jx == CompactionModes.cmNumeric)
+			if (CompactionMode == CompactionModes.cmNumeric)
 				foreach (char ch in text)
 					if (ch < '0' || ch > '9')
 						return ErrorCodes.EC_INVALIDDATAFORNUMERIC;
-			if (jz < 0 || jz > 30)
+			if (DataColumns < 0 || DataColumns > 30)
 				return ErrorCodes.EC_COLUMNSCOUNT;
-			if (ka < 0 || (ka > 0 && ka < 3) || ka > 90)
+			if (DataRows < 0 || (DataRows > 0 && DataRows < 3) || DataRows > 90)
 				return ErrorCodes.EC_ROWSCOUNT;
 			// A symbol holds at most 928 codewords.
-			if (jz > 0 && ka > 0 && jz * ka > 928)
+			if (DataColumns > 0 && DataRows > 0 && DataColumns * DataRows > 928)
 				return ErrorCodes.EC_REDUCEROWSCOUNT;
 
 			var hints = new Dictionary<EncodeHintType, object>();
 			hints[EncodeHintType.MARGIN] = 0;
 			hints[EncodeHintType.CHARACTER_SET] = "ISO-8859-1";
 			hints[EncodeHintType.DISABLE_ECI] = true;
-			hints[EncodeHintType.PDF417_COMPACT] = kb;
+			hints[EncodeHintType.PDF417_COMPACT] = CompactPDF;
 			hints[EncodeHintType.PDF417_ASPECT_RATIO] = ZX.PDF417AspectRatio.A1;
-			hints[EncodeHintType.PDF417_COMPACTION] = jx == CompactionModes.cmText ? ZX.Compaction.TEXT :
-				jx == CompactionModes.cmNumeric ? ZX.Compaction.NUMERIC : jx == CompactionModes.cmByte ? ZX.Compaction.BYTE : ZX.Compaction.AUTO;
+			hints[EncodeHintType.PDF417_COMPACTION] = CompactionMode == CompactionModes.cmText ? ZX.Compaction.TEXT :
+				CompactionMode == CompactionModes.cmNumeric ? ZX.Compaction.NUMERIC : CompactionMode == CompactionModes.cmByte ? ZX.Compaction.BYTE : ZX.Compaction.AUTO;
 			// ecl_0 to ecl_8 and eclAuto have the same numbers as ZXing's L0 to L8 and AUTO.
-			hints[EncodeHintType.ERROR_CORRECTION] = (ZX.PDF417ErrorCorrectionLevel)(int)jy;
+			hints[EncodeHintType.ERROR_CORRECTION] = (ZX.PDF417ErrorCorrectionLevel)ErrorCorrectionLevel;
 
-			if (kk)
+			if (MacroPDF)
 			{
 				// Segment index and count and the file ID are required; an empty text or -1
 				// leaves an optional field out.
-				if (km < 0 || km > 99998)
+				if (MacroPDFSegmentIdx < 0 || MacroPDFSegmentIdx > 99998)
 					return ErrorCodes.EC_MACROPDFINVALIDSEGMENTIDX;
-				if (kl < 1 || kl > 99999)
+				if (MacroPDFSegmentCount < 1 || MacroPDFSegmentCount > 99999)
 					return ErrorCodes.EC_MACROPDFINVALIDSEGMENTCOUNT;
-				if (km >= kl)
+				if (MacroPDFSegmentIdx >= MacroPDFSegmentCount)
 					return ErrorCodes.EC_MACROPDFINVALIDSEGMENTIDXORCOUNT;
 				// The file ID is groups of three digits, each 000 to 899.
-				if (!System.Text.RegularExpressions.Regex.IsMatch(kn ?? "", "^([0-8][0-9][0-9])+\\z"))
+				if (!System.Text.RegularExpressions.Regex.IsMatch(MacroPDFFileID ?? "", "^([0-8][0-9][0-9])+\\z"))
 					return ErrorCodes.EC_MACROPDFINVALIDFILEID;
-				if (!IsText(ko))
+				if (!IsText(MacroPDFFileName))
 					return ErrorCodes.EC_MACROPDFINVALIDFILENAME;
-				if (!IsText(kq) || !IsText(kr))
+				if (!IsText(MacroPDFSender) || !IsText(MacroPDFAddressee))
 					return ErrorCodes.EC_INVALIDARG;
 				long stamp = 0;
-				if (!string.IsNullOrEmpty(kp) && !long.TryParse(kp, NumberStyles.None, CultureInfo.InvariantCulture, out stamp))
+				if (!string.IsNullOrEmpty(MacroPDFTimeStamp) && !long.TryParse(MacroPDFTimeStamp, NumberStyles.None, CultureInfo.InvariantCulture, out stamp))
 					return ErrorCodes.EC_MACROPDFINVALIDTIMESTAMP;
-				if (ks < -1)
+				if (MacroPDFFileSize < -1)
 					return ErrorCodes.EC_MACROPDFINVALIDFILESIZE;
-				if (kt < -1 || kt > 65535)
+				if (MacroPDFChecksum < -1 || MacroPDFChecksum > 65535)
 					return ErrorCodes.EC_MACROPDFINVALIDFILECHECKSUM;
 				hints[EncodeHintType.PDF417_MACRO_META_DATA] = new ZXing.PDF417.PDF417MacroMetadata
 				{
-					SegmentIndex = km,
-					SegmentCount = kl,
-					FileId = kn,
-					FileName = ko,
-					Sender = kq,
-					Addressee = kr,
-					Timestamp = string.IsNullOrEmpty(kp) ? (long?)null : stamp,
-					FileSize = ks == -1 ? (long?)null : ks,
-					Checksum = kt == -1 ? (int?)null : kt
+					SegmentIndex = MacroPDFSegmentIdx,
+					SegmentCount = MacroPDFSegmentCount,
+					FileId = MacroPDFFileID,
+					FileName = MacroPDFFileName,
+					Sender = MacroPDFSender,
+					Addressee = MacroPDFAddressee,
+					Timestamp = string.IsNullOrEmpty(MacroPDFTimeStamp) ? (long?)null : stamp,
+					FileSize = MacroPDFFileSize == -1 ? (long?)null : MacroPDFFileSize,
+					Checksum = MacroPDFChecksum == -1 ? (int?)null : MacroPDFChecksum
 				};
 			}
 
 			// With the rows fixed and the columns free, the fewest columns that hold the data win.
 			var writer = new ZXing.PDF417.PDF417Writer();
-			for (int c = jz > 0 ? jz : 1; ; c++)
+			for (int c = DataColumns > 0 ? DataColumns : 1; ; c++)
 			{
-				bool fixedCols = jz > 0 || ka > 0;
+				bool fixedCols = DataColumns > 0 || DataRows > 0;
 				hints[EncodeHintType.PDF417_DIMENSIONS] = new ZX.Dimensions(fixedCols ? c : 1, fixedCols ? c : 30,
-					ka > 0 ? ka : 3, ka > 0 ? ka : (jz > 0 ? Math.Min(90, 928 / jz) : 90));
+					DataRows > 0 ? DataRows : 3, DataRows > 0 ? DataRows : (DataColumns > 0 ? Math.Min(90, 928 / DataColumns) : 90));
 				try
 				{
 					// The writer turns a symbol taller than wide unless the height hint is the
@@ -188,11 +188,11 @@ namespace Barcodes.PDF417
 						m = writer.encode(text, BarcodeFormat.PDF_417, 0, 1, hints);
 					return ErrorCodes.EC_OK;
 				}
-				catch (WriterException ex)
+				catch (WriterException Paint)
 				{
-					if (!ex.Message.StartsWith("Unable to fit"))
+					if (!Paint.Message.StartsWith("Unable to fit"))
 						return ErrorCodes.EC_DATATOLARGE;
-					if (jz > 0 || ka == 0 || c >= Math.Min(30, 928 / ka))
+					if (DataColumns > 0 || DataRows == 0 || c >= Math.Min(30, 928 / DataRows))
 						return ErrorCodes.EC_CANTENCODEINTHISRC;
 				}
 				catch (Exception)
@@ -204,7 +204,7 @@ namespace Barcodes.PDF417
 
 		private int RowHeight(int moduleWidth)
 		{
-			return Math.Max(1, (int)Math.Round(kd * moduleWidth));
+			return Math.Max(1, (int)Math.Round(Y2XRatio * moduleWidth));
 		}
 
 		/// <summary>
@@ -213,14 +213,14 @@ namespace Barcodes.PDF417
 		/// </summary>
 		private ErrorCodes Draw(Graphics g, Rectangle rc)
 		{
-			if (!kf)
-				using (Brush b = new SolidBrush(kg))
+			if (!Transparent)
+				using (Brush b = new SolidBrush(BackColor))
 					g.FillRectangle(b, rc);
 			ErrorCodes err = Encode();
 			if (err != ErrorCodes.EC_OK)
 				return err;
-			int q = kc ? 2 : 0;
-			bool turned = ke == Orientations.g90 || ke == Orientations.g270;
+			int q = QuietZone ? 2 : 0;
+			bool turned = Orientation == Orientations.g90 || Orientation == Orientations.g270;
 			int across = turned ? rc.Height : rc.Width, along = turned ? rc.Width : rc.Height;
 			int w = across / (matrix.Width + 2 * q);
 			while (w > 0 && RowHeight(w) * matrix.Height + 2 * q * w > along)
@@ -230,9 +230,9 @@ namespace Barcodes.PDF417
 			int h = RowHeight(w);
 			int sw = (matrix.Width + 2 * q) * w, sh = matrix.Height * h + 2 * q * w;
 			int dw = turned ? sh : sw, dh = turned ? sw : sh;
-			int x0 = rc.X + (ki == HorizontalAlignment.hLeft ? 0 : ki == HorizontalAlignment.hCenter ? (rc.Width - dw) / 2 : rc.Width - dw);
-			int y0 = rc.Y + (kj == VerticalAlignment.vTop ? 0 : kj == VerticalAlignment.vCenter ? (rc.Height - dh) / 2 : rc.Height - dh);
-			using (Brush b = new SolidBrush(kh))
+			int x0 = rc.X + (AlignH == HorizontalAlignment.hLeft ? 0 : AlignH == HorizontalAlignment.hCenter ? (rc.Width - dw) / 2 : rc.Width - dw);
+			int y0 = rc.Y + (AlignV == VerticalAlignment.vTop ? 0 : AlignV == VerticalAlignment.vCenter ? (rc.Height - dh) / 2 : rc.Height - dh);
+			using (Brush b = new SolidBrush(ForeColor))
 			{
 				for (int y = 0; y < matrix.Height; y++)
 				{
@@ -245,7 +245,7 @@ namespace Barcodes.PDF417
 							run++;
 						// The bar (mx, my, mw, h) in the upright sw x sh symbol, turned clockwise.
 						int mx = (q + x) * w, my = q * w + y * h, mw = run * w;
-						switch (ke)
+						switch (Orientation)
 						{
 							case Orientations.g90: g.FillRectangle(b, x0 + sh - my - h, y0 + mx, h, mw); break;
 							case Orientations.g180: g.FillRectangle(b, x0 + sw - mx - mw, y0 + sh - my - h, mw, h); break;
@@ -281,7 +281,7 @@ namespace Barcodes.PDF417
 				return Draw(g, new Rectangle(0, 0, cx, cy));
 		}
 
-		internal void ex(Graphics g, Rectangle rc)
+		internal void Paint(Graphics g, Rectangle rc)
 		{
 			Draw(g, rc);
 		}
@@ -289,7 +289,7 @@ namespace Barcodes.PDF417
 		/// <summary>
 		/// The format comes from the file's extension among the system's image encoders.
 		/// </summary>
-		internal ErrorCodes ep(double cx, double cy, string sFileName, int lRes, Dimensions dm)
+		internal ErrorCodes SaveToImageFile(double cx, double cy, string sFileName, int lRes, Dimensions dm)
 		{
 			string ext = "*" + Path.GetExtension(sFileName ?? "").ToUpperInvariant();
 			ImageCodecInfo codec = null;
@@ -308,7 +308,7 @@ namespace Barcodes.PDF417
 				if (codec.FormatID == ImageFormat.Jpeg.Guid)
 				{
 					ps = new EncoderParameters(1);
-					ps.Param[0] = new EncoderParameter(System.Drawing.Imaging.Encoder.Quality, (long)ku);
+					ps.Param[0] = new EncoderParameter(System.Drawing.Imaging.Encoder.Quality, (long)JPEGQuality);
 				}
 				try
 				{
@@ -322,7 +322,7 @@ namespace Barcodes.PDF417
 			return ErrorCodes.EC_OK;
 		}
 
-		internal ErrorCodes eq(int cx, int cy)
+		internal ErrorCodes CopyToClipboard(int cx, int cy)
 		{
 			// The bitmap is left to the clipboard, which under Mono keeps and reads that object.
 			Bitmap bmp;
@@ -340,12 +340,12 @@ namespace Barcodes.PDF417
 			return ErrorCodes.EC_OK;
 		}
 
-		internal ErrorCodes er(double x, double y, double cx, double cy, Dimensions dm, IntPtr hDC)
+		internal ErrorCodes DrawPDF417ToSize(double x, double y, double cx, double cy, Dimensions dm, IntPtr hDC)
 		{
 			try
 			{
 				using (Graphics g = Graphics.FromHdc(hDC))
-					return er(x, y, cx, cy, dm, g);
+					return DrawPDF417ToSize(x, y, cx, cy, dm, g);
 			}
 			catch (Exception)
 			{
@@ -353,7 +353,7 @@ namespace Barcodes.PDF417
 			}
 		}
 
-		internal ErrorCodes er(double x, double y, double cx, double cy, Dimensions dm, Graphics gr)
+		internal ErrorCodes DrawPDF417ToSize(double x, double y, double cx, double cy, Dimensions dm, Graphics gr)
 		{
 			Rectangle rc = new Rectangle(ToPixels(x, dm, gr.DpiX), ToPixels(y, dm, gr.DpiY), ToPixels(cx, dm, gr.DpiX), ToPixels(cy, dm, gr.DpiY));
 			if (rc.Width <= 0 || rc.Height <= 0)
@@ -364,7 +364,7 @@ namespace Barcodes.PDF417
 		/// <summary>
 		/// Width and height of the symbol, quiet zone included, for a module width of xDim.
 		/// </summary>
-		internal ErrorCodes hd(double xDim, int xRes, int yRes, Dimensions dmIn, Dimensions dmOut, out double width, out double height)
+		internal ErrorCodes GetPDF417Size(double xDim, int xRes, int yRes, Dimensions dmIn, Dimensions dmOut, out double width, out double height)
 		{
 			width = height = 0;
 			if (xDim <= 0 || xRes <= 0 || yRes <= 0)
@@ -372,16 +372,16 @@ namespace Barcodes.PDF417
 			ErrorCodes err = Encode();
 			if (err != ErrorCodes.EC_OK)
 				return err;
-			int q = kc ? 2 : 0;
+			int q = QuietZone ? 2 : 0;
 			double module = ToInches(xDim, dmIn, xRes);
-			double across = (matrix.Width + 2 * q) * module, along = (matrix.Height * kd + 2 * q) * module;
-			bool turned = ke == Orientations.g90 || ke == Orientations.g270;
+			double across = (matrix.Width + 2 * q) * module, along = (matrix.Height * Y2XRatio + 2 * q) * module;
+			bool turned = Orientation == Orientations.g90 || Orientation == Orientations.g270;
 			width = (turned ? along : across) / ToInches(1, dmOut, xRes);
 			height = (turned ? across : along) / ToInches(1, dmOut, yRes);
 			return ErrorCodes.EC_OK;
 		}
 
-		internal string ey(ErrorCodes errCode)
+		internal string GetErrorMessage(ErrorCodes errCode)
 		{
 			switch (errCode)
 			{

@@ -1,8 +1,8 @@
 namespace Barcodes.Strings {
 	internal sealed partial class EncodingTables {
 		/// <summary>
-		/// Field initialisers run before the constructor body, so all four arrays exist before hy
-		/// is called.
+		/// Field initialisers run before the constructor body, so all four arrays exist before
+		/// FillTables is called.
 		/// </summary>
 		private uint[,] table100x100 = new uint[100, 100];
 
@@ -13,10 +13,10 @@ namespace Barcodes.Strings {
 		private uint[] table512 = new uint[512];
 
 		public EncodingTables() {
-			hy();
+			FillTables();
 		}
 
 		// Not on the renderer's path: ZXing.Net encodes the symbol, so the tables stay unfilled.
-		private void hy() { }
+		private void FillTables() { }
 	}
 }
