@@ -1,4 +1,0 @@
-Partial Class frmProyectoImpresion
-    Inherits System.Windows.Forms.Form
-
-End Class
