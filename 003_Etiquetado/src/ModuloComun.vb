@@ -7,8 +7,6 @@ Module ModuloComun
     Private TablaActual As New DataSet
     Private bBuscandoCombo As Boolean
     Private bFormateandoControl As Boolean
-    Public Const vbKeyBack As Integer = 8
-    Public Const vbKeyReturn As Integer = 13
     Public Enum TextBoxFormat
         Uppercase = 0
     End Enum
@@ -317,9 +315,9 @@ Public Function RellenaCombo(ByVal obj As ComboBox, ByVal Key As Integer) As Boo
     Dim CadenaBuscar As String
     Dim LenCadenaBuscar As Integer
     Select Case Key
-        Case vbKeyBack
+        Case Keys.Back
             RellenaCombo = False
-        Case vbKeyReturn
+        Case Keys.Return
             Tabular(Key)
             bBuscandoCombo = False
             RellenaCombo = False
@@ -432,7 +430,7 @@ Public Sub FormatoTextBox(ByRef txtTextBox As Object, ByVal Formato As Integer)
     Nuevo = 0
 
     Select Case Formato
-        Case 0
+        Case TextBoxFormat.Uppercase
             'Pasar a Mayusculas
             txtTextBox.Text = Replace(UCase(txtTextBox.Text), "'", "´")
         Case 1
@@ -598,7 +596,7 @@ Public Function BuscaCaracter(ByVal Texto As String, ByVal Caracter As String, O
     Next Pos
 End Function
 Public Function Tabular(ByVal keyascii As Integer) As Integer
-    If keyascii = 13 Then
+    If keyascii = Keys.Return Then
         System.Windows.Forms.SendKeys.Send("{TAB}")
         Tabular = 0
     Else

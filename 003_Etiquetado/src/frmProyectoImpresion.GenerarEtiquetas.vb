@@ -108,7 +108,7 @@ Partial Public Class frmProyectoImpresion
                 Etiq0 = "#CAB#0000#" & NumPalet & "|" & NombreEmpresa & "|" & NumExpediente & "|" & Bulto & Palet & "|00|" & IDExpediente & vbCr
                 ' Header, chunk and the trailing vbCr together fill at most 1043 characters. For
                 ' example, a 60-character header leaves 1043 - 61 = 982 data characters per chunk.
-                Dim TamMaxCadena As Integer = (1043 - (Etiq0.Length + 1))
+                Dim TamMaxCadena As Integer = (VarApli.TamañoDatamatrix - (Etiq0.Length + 1))
 
                 Bulto += 1
                 If Bulto > 4 Then
@@ -132,7 +132,7 @@ Partial Public Class frmProyectoImpresion
                 ' Bulto and Palet are joined as text, not added. Bulto cycles 1 to 4 and Palet
                 ' rises every fourth chunk, so the fifth chunk gets "12".
                 Etiq0 = "#CAB#0000#" & NumPalet & "|" & NombreEmpresa & "|" & NumExpediente & "|" & Bulto & Palet & "|" & Serie.ToString("00") & "|" & IDExpediente & vbCr
-                Dim TamMaxCadena As Integer = (1043 - (Etiq0.Length + 1))
+                Dim TamMaxCadena As Integer = (VarApli.TamañoDatamatrix - (Etiq0.Length + 1))
                 ' The real chunk length replaces "0000" with the same four-digit width, so
                 ' TamMaxCadena from the line above still fits. Only the last chunk can be shorter.
                 Etiq0 = "#CAB#" & Mid(Etiq, Pos, TamMaxCadena).Length.ToString("0000") & "#" & NumPalet & "|" & NombreEmpresa & "|" & NumExpediente & "|" & Bulto & Palet & "|" & Serie.ToString("00") & "|" & IDExpediente & vbCr

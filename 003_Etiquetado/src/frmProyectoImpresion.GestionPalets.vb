@@ -40,7 +40,7 @@ Partial Public Class frmProyectoImpresion
                                     ' Keypad codes start at 96 (NumPad0), so subtracting 96 maps
                                     ' the keypad to D0 to D9. For example, NumPad7 (103) gives 7,
                                     ' which becomes D7, and Chr of that is "7".
-                                    Select Case e.KeyCode - 96
+                                    Select Case e.KeyCode - Keys.NumPad0
                                         Case 0 : KeyCode = Keys.D0
                                         Case 1 : KeyCode = Keys.D1
                                         Case 2 : KeyCode = Keys.D2

@@ -1,6 +1,6 @@
 Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.Shared
-Imports ExpandableGridView
+Imports AdvancedDataGridView
 Imports System.IO
 Partial Public Class frmProyectoImpresion
     Inherits System.Windows.Forms.Form
