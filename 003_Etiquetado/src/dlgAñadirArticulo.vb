@@ -52,7 +52,7 @@ Public Class dlgAñadirArticulo
 
     Private Sub dlgAñadirArticulo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim dregd As DataRow
-        Dim NALanterior As String = ""
+        Dim NAdjudicacionAnterior As String = ""
         Dim NLoteAnterior As String = ""
         Dim NArticuloAnterior As String = ""
 
@@ -60,11 +60,11 @@ Public Class dlgAñadirArticulo
             ' Only consecutive rows with the same adjudicación, lote and artículo collapse into
             ' one entry, so the rows must arrive grouped by those three fields. Otherwise an
             ' article is listed twice.
-            If (ExtraeCampo(dregd.Item("NAdjudicacion"), "", True) <> NALanterior Or _
+            If (ExtraeCampo(dregd.Item("NAdjudicacion"), "", True) <> NAdjudicacionAnterior Or _
                 ExtraeCampo(dregd.Item("NLote"), "", True) <> NLoteAnterior Or _
                 ExtraeCampo(dregd.Item("NArticulo"), "", True) <> NArticuloAnterior) Then
 
-                NALanterior = ExtraeCampo(dregd.Item("NAdjudicacion"), "", True)
+                NAdjudicacionAnterior = ExtraeCampo(dregd.Item("NAdjudicacion"), "", True)
                 NLoteAnterior = ExtraeCampo(dregd.Item("NLote"), "", True)
                 NArticuloAnterior = ExtraeCampo(dregd.Item("NArticulo"), "", True)
 

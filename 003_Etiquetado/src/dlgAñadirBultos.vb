@@ -9,13 +9,13 @@ Public Class dlgAñadirBultos
     ''' panel.
     ''' </summary>
     Public BultosSinPalets As Boolean = False
-    Private Sub txtNCajasPalet_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNBultosPalet.TextChanged
+    Private Sub txtNBultosPalet_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNBultosPalet.TextChanged
 
         ModuloComun.FormatoTextBox(sender, 1)
 
     End Sub
 
-    Private Sub dlgAñadirPalets_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub dlgAñadirBultos_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         If BultosSinPalets Then
             lblBultosPalet.Visible = False

@@ -117,7 +117,7 @@ Partial Public Class frmProyectoImpresion
                             ' Takes the text after the first '/' in NArticulo, so every NArticulo
                             ' here must contain a '/'. Without one, Split returns a single element
                             ' and index 1 throws.
-                            Dim strCodAperturaUbicacion As String = CStr(ExtraeCampo(dr2.Item("NArticulo"), "", True)).Split("/"c)(1)
+                            Dim TipoArticulo As String = CStr(ExtraeCampo(dr2.Item("NArticulo"), "", True)).Split("/"c)(1)
 
                             ' Exit Sub leaves the whole procedure, not just this article. Once any
                             ' article of the type has nothing pending, the remaining articles,
@@ -131,7 +131,7 @@ Partial Public Class frmProyectoImpresion
                                                                                                 ExtraeCampo(dr2.Item("NArticulo"), "", True), ExtraeCampo(dr2.Item("NomArticulo"), "", True), _
                                                                                                 ExtraeCampo(dr2.Item("NBultoLote"), 0, True), ExtraeCampo(dr2.Item("TotalBultosLote"), 0, True), vlContadorElemento, ExtraeCampo(dr2.Item("NElemento"), "", True), _
                                                                                                 "", ExtraeCampo(dr2.Item("NSerie"), False, True), UltimoBulto, _
-                                                                                                strCodAperturaUbicacion)
+                                                                                                TipoArticulo)
                             Next
 
                             ' Lowers Pendiente on every matching row, so the next box of this type
@@ -268,7 +268,7 @@ Partial Public Class frmProyectoImpresion
         NElemento = dgPalets.Item(cNElementoPalets.Name, NFila).Value
         Dim nid As Integer
         nid = dgPalets.Item(cIDPalets.Name, NFila).Value
-        Dim vlBool As Boolean = IIf(ExtraeCampo(dgPalets.Item(cNSerieArticuloPalets.Name, NFila).Value, "", True) = "", False, True)
+        Dim TieneNSerie As Boolean = IIf(ExtraeCampo(dgPalets.Item(cNSerieArticuloPalets.Name, NFila).Value, "", True) = "", False, True)
 
         Dim node1 As TreeGridNode
         'Variable de suma de cajas
@@ -296,7 +296,7 @@ Partial Public Class frmProyectoImpresion
 
                                     If node4.Cells(cNElementoPalets.Name).Value = NElemento And node4.Cells(cIDPalets.Name).Value = nid Then
 
-                                        If vlBool Then
+                                        If TieneNSerie Then
                                             node4.DefaultCellStyle.BackColor = Color.LightGreen
                                         Else
                                             node4.DefaultCellStyle.BackColor = Color.LightCoral

@@ -17,8 +17,8 @@ Partial Public Class frmProyectoImpresion
         Dim CadenaArticulos As String = ""
         Dim CadenaElementos As String = ""
         Dim bExcluido As Boolean = False
-        Dim NombreEmpresa As String = lblNEmpresa.Text
-        Dim NomExpediente As String = lblNomEmpresa.Text
+        Dim NEmpresa As String = lblNEmpresa.Text
+        Dim NomEmpresa As String = lblNomEmpresa.Text
         Dim NumExpediente As String = lblExpediente.Text
         Dim IDExpediente As String = lbIDExpediente.Text
         Dim NumPalet As String
@@ -33,7 +33,7 @@ Partial Public Class frmProyectoImpresion
         CadenaElementos = ""
 
         If Nodo.Nodes.Count > 0 Then
-            Etiq += "#G#|" & NombreEmpresa & "|" & NumExpediente & "|" & TipoProveedor & "|" & NumPalet & "|" & IDExpediente & vbCr
+            Etiq += "#G#|" & NEmpresa & "|" & NumExpediente & "|" & TipoProveedor & "|" & NumPalet & "|" & IDExpediente & vbCr
             Etiq += "#L#" & vbCr
 
             For Each Node As TreeGridNode In Nodo.Nodes
@@ -105,7 +105,7 @@ Partial Public Class frmProyectoImpresion
             ' count, so both passes cut the data at the same positions.
             Do While Pos <= Etiq.Length
                 Dim Etiq0 As String
-                Etiq0 = "#CAB#0000#" & NumPalet & "|" & NombreEmpresa & "|" & NumExpediente & "|" & Bulto & Palet & "|00|" & IDExpediente & vbCr
+                Etiq0 = "#CAB#0000#" & NumPalet & "|" & NEmpresa & "|" & NumExpediente & "|" & Bulto & Palet & "|00|" & IDExpediente & vbCr
                 ' Header, chunk and the trailing vbCr together fill at most 1043 characters. For
                 ' example, a 60-character header leaves 1043 - 61 = 982 data characters per chunk.
                 Dim TamMaxCadena As Integer = (VarApli.TamañoDatamatrix - (Etiq0.Length + 1))
@@ -131,11 +131,11 @@ Partial Public Class frmProyectoImpresion
                 Dim Etiq0 As String
                 ' Bulto and Palet are joined as text, not added. Bulto cycles 1 to 4 and Palet
                 ' rises every fourth chunk, so the fifth chunk gets "12".
-                Etiq0 = "#CAB#0000#" & NumPalet & "|" & NombreEmpresa & "|" & NumExpediente & "|" & Bulto & Palet & "|" & Serie.ToString("00") & "|" & IDExpediente & vbCr
+                Etiq0 = "#CAB#0000#" & NumPalet & "|" & NEmpresa & "|" & NumExpediente & "|" & Bulto & Palet & "|" & Serie.ToString("00") & "|" & IDExpediente & vbCr
                 Dim TamMaxCadena As Integer = (VarApli.TamañoDatamatrix - (Etiq0.Length + 1))
                 ' The real chunk length replaces "0000" with the same four-digit width, so
                 ' TamMaxCadena from the line above still fits. Only the last chunk can be shorter.
-                Etiq0 = "#CAB#" & Mid(Etiq, Pos, TamMaxCadena).Length.ToString("0000") & "#" & NumPalet & "|" & NombreEmpresa & "|" & NumExpediente & "|" & Bulto & Palet & "|" & Serie.ToString("00") & "|" & IDExpediente & vbCr
+                Etiq0 = "#CAB#" & Mid(Etiq, Pos, TamMaxCadena).Length.ToString("0000") & "#" & NumPalet & "|" & NEmpresa & "|" & NumExpediente & "|" & Bulto & Palet & "|" & Serie.ToString("00") & "|" & IDExpediente & vbCr
                 If TipoDatosEtiqueta = TiposDatosEtiquetas.DatosEtiqueta Then
                     Etiquetas(Etiquetas.GetLength(0) - 1) = Etiq0 & Mid(Etiq, Pos, TamMaxCadena) & vbCr
                 Else
@@ -163,10 +163,10 @@ Partial Public Class frmProyectoImpresion
                 If i + 1 < Etiquetas.GetLength(0) Then Linea2 = Etiquetas(i + 1)
                 If i + 2 < Etiquetas.GetLength(0) Then Linea3 = Etiquetas(i + 2)
                 If i + 3 < Etiquetas.GetLength(0) Then Linea4 = Etiquetas(i + 3)
-                Dim CadenaElemnentos As String = ""
+                Dim TextoArticulos As String = ""
                 ' On a mixed pallet the article and element text stays empty on every label row.
                 If bExcluido = False Then
-                    CadenaElemnentos = CadenaArticulos & IIf(CadenaElementos.Length > 0, vbCrLf & "Elementos: " & CadenaElementos, "")
+                    TextoArticulos = CadenaArticulos & IIf(CadenaElementos.Length > 0, vbCrLf & "Elementos: " & CadenaElementos, "")
                 End If
                 Dim bByteLinea1 As Byte()
                 Dim bByteLinea2 As Byte()
@@ -183,7 +183,7 @@ Partial Public Class frmProyectoImpresion
                     bByteLinea3 = CodigoDataMatrix(Linea3)
                     bByteLinea4 = CodigoDataMatrix(Linea4)
                 End If
-                dsImp.Palet.AddPaletRow(NombreEmpresa & " " & NomExpediente, NumExpediente, CadenaElemnentos, Cajas, CInt(NumPalet), TotalPalets, bByteLinea1, bByteLinea2, bByteLinea3, bByteLinea4, CStr(j) & "/" & CStr(NumeroEtiquetas))
+                dsImp.Palet.AddPaletRow(NEmpresa & " " & NomEmpresa, NumExpediente, TextoArticulos, Cajas, CInt(NumPalet), TotalPalets, bByteLinea1, bByteLinea2, bByteLinea3, bByteLinea4, CStr(j) & "/" & CStr(NumeroEtiquetas))
                 j += 1
             Next
 
@@ -208,18 +208,18 @@ Partial Public Class frmProyectoImpresion
         Dim Etiq As String = ""
         Dim Etiq1 As String = ""
         Dim Etiq2 As String = ""
-        Dim NombreEmpresa As String = lblNEmpresa.Text
-        Dim NomExpediente As String = lblNomEmpresa.Text
+        Dim NEmpresa As String = lblNEmpresa.Text
+        Dim NomEmpresa As String = lblNomEmpresa.Text
         Dim NumExpediente As String = lblExpediente.Text
         Dim IDExpediente As String = lbIDExpediente.Text
-        Dim LoteE As String = ""
+        Dim AdjudicacionE As String = ""
         Dim LoteEnv As String = ""
         Dim ArticuloE As String = ""
         Dim NomArticuloE As String = ""
         Dim Elementos As String = ""
         Dim TipoProveedor As String = lblTipoProveedor.Text
         Dim Serie As Integer = 0
-        Dim Elem As String = ""
+        Dim NumerosSerie As String = ""
         Dim NumElemento As Integer = 1
         Dim BultosLote As Integer = 0
         Dim TotalBultosLote As Integer = 0
@@ -231,20 +231,20 @@ Partial Public Class frmProyectoImpresion
             Dim oRow As DataRow
             For Each oRow In dtArticulosCajaPalets.Rows
 
-                If LoteE <> ExtraeCampo(oRow("NAdjudicacion"), "", True) Or LoteEnv <> ExtraeCampo(oRow("NLote"), "", True) Or ArticuloE <> ExtraeCampo(oRow("NArticulo"), "", True) Or Elementos <> ExtraeCampo(oRow("NElemento"), "", True) Then
-                    LoteE = ExtraeCampo(oRow("NAdjudicacion"), "", True)
+                If AdjudicacionE <> ExtraeCampo(oRow("NAdjudicacion"), "", True) Or LoteEnv <> ExtraeCampo(oRow("NLote"), "", True) Or ArticuloE <> ExtraeCampo(oRow("NArticulo"), "", True) Or Elementos <> ExtraeCampo(oRow("NElemento"), "", True) Then
+                    AdjudicacionE = ExtraeCampo(oRow("NAdjudicacion"), "", True)
                     LoteEnv = ExtraeCampo(oRow("NLote"), "", True)
                     ArticuloE = ExtraeCampo(oRow("NArticulo"), "", True)
                     NomArticuloE = ExtraeCampo(oRow("NomArticulo"), "", True)
                     Elementos = ExtraeCampo(oRow("NElemento"), "", True)
-                    Etiq2 += "#A#|" & LoteE & "|" & LoteEnv & "|" & ArticuloE & "|" & Elementos & vbCr
+                    Etiq2 += "#A#|" & AdjudicacionE & "|" & LoteEnv & "|" & ArticuloE & "|" & Elementos & vbCr
                 End If
                 ' After the loop Serie holds the ID of the last row, which sorts last within its
                 ' group.
                 Serie = CInt(ExtraeCampo(oRow("ID"), 0, True))
                 Etiq2 += ExtraeCampo(oRow("ID"), "", True) & "|" & ExtraeCampo(oRow("NSerie"), "", True) & vbCr
                 If ExtraeCampo(oRow("NSerie"), "", True) <> "" Then
-                    Elem += CStr(ExtraeCampo(oRow("NSerie"), "", True)) & vbCrLf
+                    NumerosSerie += CStr(ExtraeCampo(oRow("NSerie"), "", True)) & vbCrLf
                     NumElemento += 1
                     If NumElemento > 2 Then NumElemento = 1
                 End If
@@ -255,7 +255,7 @@ Partial Public Class frmProyectoImpresion
 
         ' With no matching rows the label still carries this header, with zeros for Serie and the
         ' lot counts.
-        Etiq = "#G#|" & NombreEmpresa & "|" & NumExpediente & "|" & TipoProveedor & "|" & Serie & "|" & BultosLote & "|" & TotalBultosLote & "|" & IDExpediente & vbCr
+        Etiq = "#G#|" & NEmpresa & "|" & NumExpediente & "|" & TipoProveedor & "|" & Serie & "|" & BultosLote & "|" & TotalBultosLote & "|" & IDExpediente & vbCr
         Etiq1 = Etiq & Etiq2 & "#F#"
         ' The length is written with three digits and counts the text before any conversion.
         Etiq = "#CB#" & Etiq1.Length.ToString("000") & "#" & vbCr
@@ -267,7 +267,7 @@ Partial Public Class frmProyectoImpresion
             bByte = CodigoPDF417(CadenaEtiquetas)
         End If
         ' A negative pallet number is stored as 0, and the row number sets the print order.
-        dsImp.Bulto.AddBultoRow(NombreEmpresa & " " & NomExpediente, NumExpediente, LoteE, LoteEnv, ArticuloE & " " & NomArticuloE, Serie, TotalBultosLote, BultosLote, bByte, IIf(NPalet < 0, 0, NPalet), NBultoPalet, Elem, dsImp.Bulto.Rows.Count + 1)
+        dsImp.Bulto.AddBultoRow(NEmpresa & " " & NomEmpresa, NumExpediente, AdjudicacionE, LoteEnv, ArticuloE & " " & NomArticuloE, Serie, TotalBultosLote, BultosLote, bByte, IIf(NPalet < 0, 0, NPalet), NBultoPalet, NumerosSerie, dsImp.Bulto.Rows.Count + 1)
 
 
     End Sub
@@ -285,14 +285,14 @@ Partial Public Class frmProyectoImpresion
                 ' DrawToBitmap copies it.
                 Application.DoEvents()
 
-                Dim bBalanzas As Bitmap
+                Dim bmpTemp As Bitmap
                 Dim iImagen1 As Image
 
-                bBalanzas = New Bitmap(DataMatrix.Width, DataMatrix.Height)
-                Dim RectNivelBalanza As New Rectangle(0, 0, (DataMatrix.Width - 1), (DataMatrix.Height - 1))
-                DataMatrix.DrawToBitmap(bBalanzas, RectNivelBalanza)
+                bmpTemp = New Bitmap(DataMatrix.Width, DataMatrix.Height)
+                Dim Destino As New Rectangle(0, 0, (DataMatrix.Width - 1), (DataMatrix.Height - 1))
+                DataMatrix.DrawToBitmap(bmpTemp, Destino)
 
-                iImagen1 = bBalanzas
+                iImagen1 = bmpTemp
                 Dim DatamatrixBmap As New Bitmap(iImagen1, iImagen1.Width, iImagen1.Height)
                 Dim Origen As Integer = 0
                 ' Row 300 is scanned from the left for the first non-white pixel to find where the
@@ -325,7 +325,7 @@ Partial Public Class frmProyectoImpresion
 
                     Dim stream As New MemoryStream
                     iImagen1.Save(stream, Imaging.ImageFormat.Jpeg)
-                    DatamatrixBmap1.Dispose() : DatamatrixBmap.Dispose() : bBalanzas.Dispose()
+                    DatamatrixBmap1.Dispose() : DatamatrixBmap.Dispose() : bmpTemp.Dispose()
                     Dim st(CInt(stream.Length) - 1) As Byte
                     stream.Position = 0
                     stream.Read(st, 0, (System.Convert.ToInt32(stream.Length)))

@@ -118,14 +118,14 @@ Partial Public Class frmProyectoImpresion
             ' Nodes are only collected here and removed after the loop, so the SelectedRows
             ' collection does not change while it is being enumerated.
             For Each fila As DataGridViewRow In dgPalets.SelectedRows
-                Dim NodoPalet As AdvancedDataGridView.TreeGridNode = dgPalets.GetNodeForRow(fila)
+                Dim NodoBulto As AdvancedDataGridView.TreeGridNode = dgPalets.GetNodeForRow(fila)
                 ' Only package rows are removed. Palet rows in the selection are ignored.
-                If NodoPalet.Selected And NodoPalet.Cells(cTipoElementoPalets.Name).Value = "Bulto" Then
+                If NodoBulto.Selected And NodoBulto.Cells(cTipoElementoPalets.Name).Value = "Bulto" Then
 
                     ' Both calls receive the node while it is still attached to its palet, before
                     ' it is removed from the tree.
-                    DevolverArticulosPendientes(NodoPalet)
-                    EliminarDatosTablaPalets(NodoPalet)
+                    DevolverArticulosPendientes(NodoBulto)
+                    EliminarDatosTablaPalets(NodoBulto)
 
                     If Not nodosEliminados Is Nothing Then
                         ' This grows the array by one. With n elements, ReDim 0 To n gives n + 1,
@@ -134,7 +134,7 @@ Partial Public Class frmProyectoImpresion
                     Else
                         ReDim nodosEliminados(0 To 0)
                     End If
-                    nodosEliminados(nodosEliminados.GetLength(0) - 1) = NodoPalet
+                    nodosEliminados(nodosEliminados.GetLength(0) - 1) = NodoBulto
                 End If
             Next
             If Not nodosEliminados Is Nothing Then
@@ -250,19 +250,19 @@ Partial Public Class frmProyectoImpresion
         ' With no palet nodes, the panel is shown and hidden again without producing any output.
         If dgPalets.Nodes.Count > 0 Then
 
-            Dim nPaletPrimero As Integer
+            Dim TotalPalets As Integer
             ' If the first node has a palet number of 0 or less, it does not count towards the
             ' total. With 5 nodes and the first at 0, the total is 4.
             If dgPalets.Nodes(0).Cells(cNPaletPalets.Name).Value <= 0 Then
-                nPaletPrimero = dgPalets.Nodes.Count - 1
+                TotalPalets = dgPalets.Nodes.Count - 1
             Else
-                nPaletPrimero = dgPalets.Nodes.Count
+                TotalPalets = dgPalets.Nodes.Count
             End If
             For Each fila As DataGridViewRow In dgPalets.SelectedRows
                 Dim NodoCajaPalet As AdvancedDataGridView.TreeGridNode = dgPalets.GetNodeForRow(fila)
                 ' Palets with a number of 0 or less never get a label, even when selected.
                 If NodoCajaPalet.Selected And NodoCajaPalet.Cells(cTipoElementoPalets.Name).Value = "Palet" And NodoCajaPalet.Cells(cNPaletPalets.Name).Value > 0 Then
-                    GenerarEtiquetasPalet(NodoCajaPalet, nPaletPrimero, datosEtiquetas, TipoDatosEtiquetas)
+                    GenerarEtiquetasPalet(NodoCajaPalet, TotalPalets, datosEtiquetas, TipoDatosEtiquetas)
 
                 End If
                 ' The bar advances for every selected row, skipped ones included, so it ends at

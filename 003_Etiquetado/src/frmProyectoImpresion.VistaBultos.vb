@@ -400,13 +400,13 @@ Partial Public Class frmProyectoImpresion
         Dim NPalet As Integer
         Dim NBultoPalet As Integer
         Dim NBulto As Integer
-        Dim NBultoBajo As Integer
+        Dim NPaletAnterior As Integer
         Dim NBultoAnterior As Integer
         NPalet = 0
         NBultoPalet = 0
         NBulto = 0
         ' -2 never equals a mapped pallet value, so the first row always opens a new pallet group.
-        NBultoBajo = -2
+        NPaletAnterior = -2
         NBultoAnterior = -1
         ' The table is rebuilt from the grid alone, so the grid must already hold every package.
         ' This is why callers run CargarTablaBultos first.
@@ -417,7 +417,7 @@ Partial Public Class frmProyectoImpresion
         ' first in its pallet.
         For Each Fila In dgBultos.Rows
             'Renumeramos los Palets si el nPalet es superior a 0 y distinto de -1
-            If CInt(TextoNumerico(CStr(Fila.Cells(cNPaletBultos.Name).Value), "-1")) <> NBultoBajo Then
+            If CInt(TextoNumerico(CStr(Fila.Cells(cNPaletBultos.Name).Value), "-1")) <> NPaletAnterior Then
                 ' Pallet values of 0 or less are treated as unassigned: they get -1 in the table
                 ' and are shown as "-".
                 If CInt(TextoNumerico(CStr(Fila.Cells(cNPaletBultos.Name).Value), "-1")) > 0 Then
@@ -425,7 +425,7 @@ Partial Public Class frmProyectoImpresion
                 Else
                     NPalet = -1
                 End If
-                NBultoBajo = CInt(TextoNumerico(CStr(Fila.Cells(cNPaletBultos.Name).Value), "-1"))
+                NPaletAnterior = CInt(TextoNumerico(CStr(Fila.Cells(cNPaletBultos.Name).Value), "-1"))
                 NBultoPalet = 0
             End If
             'Renumeramos el Nº de Bulto (general) dentro del palet

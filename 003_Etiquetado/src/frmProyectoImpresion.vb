@@ -40,7 +40,7 @@ Partial Public Class frmProyectoImpresion
         End If
     End Sub
 
-    Private Sub frmClientes_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmProyectoImpresion_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Limpiar()
         Habilitar(False)
         txtReferencia.Focus()
@@ -187,7 +187,7 @@ Partial Public Class frmProyectoImpresion
 
 #Region "Opciones voladas"
 
-    Private Sub dlgTiposRollado_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmProyectoImpresion_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' Shortcuts fire only with no modifier keys, and never while dgPalets has focus, so the
         ' tree grid keeps its own key handling.
         If Not e.Shift And Not e.Control And Not e.Alt Then
@@ -219,16 +219,16 @@ Partial Public Class frmProyectoImpresion
         End If
     End Sub
 
-    Private Sub CargarDatos(ByVal Codigo As String)
+    Private Sub CargarDatos(ByVal Ruta As String)
         Try
             ' A fresh typed DataSet is created before ReadXml so that rows from the previous
             ' project are not merged into the loaded one.
             Aplicacion.dsProyecto = New dsProyectoImpresion
-            Aplicacion.dsProyecto.ReadXml(Codigo)
+            Aplicacion.dsProyecto.ReadXml(Ruta)
             ' A file with no ProyectoImpresion row is rejected. The controls stay as Limpiar left
             ' them, and editing is not enabled.
             If Aplicacion.dsProyecto.ProyectoImpresion.Rows.Count > 0 Then
-                lblRutaProyecto.Text = Codigo
+                lblRutaProyecto.Text = Ruta
                 ' Only the first header row is read. GuardarProyecto clears that table before
                 ' adding its single row.
                 txtReferencia.Text = ExtraeCampo(Aplicacion.dsProyecto.ProyectoImpresion.Rows(0)("Referencia"), "", True)
@@ -262,7 +262,7 @@ Partial Public Class frmProyectoImpresion
 
     End Sub
 
-    Private Sub dlgTipoRollado_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmProyectoImpresion_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
         ' The title-bar control box is removed on every resize, so closing goes through btnCerrar,
         ' Escape or Alt+F4 and always reaches FormClosing.
         Me.ControlBox = False
