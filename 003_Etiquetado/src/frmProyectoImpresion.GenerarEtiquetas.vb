@@ -81,20 +81,10 @@ Partial Public Class frmProyectoImpresion
             End If
             Etiq += "#F#"
 
-            Dim bytesGD As Byte()
-            Dim sCadenaGD As String
-            Dim byteout As Byte()
-
             ' The payload is compressed and then turned back into a string, so it can be cut with
             ' Mid, which counts from 1, hence Pos starts at 1.
-            bytesGD = ASCIIE_Bytes(Etiq)
             Dim oGZIP As New GZIP2
-            byteout = oGZIP.CompressByte(bytesGD)
-
-            sCadenaGD = ASCIIE_String(byteout)
-
-
-            Etiq = sCadenaGD
+            Etiq = ASCIIE_String(oGZIP.CompressByte(ASCIIE_Bytes(Etiq)))
             Dim Pos As Integer = 1
             Dim PosTotal As Integer = 0
             Dim Bulto As Integer = 1
@@ -199,8 +189,7 @@ Partial Public Class frmProyectoImpresion
     Private Sub GenerarEtiquetaBulto(ByVal NPalet As Integer, ByVal NBultoPalet As Integer, ByVal NBultoGeneral As Integer, ByVal SinPalet As Boolean, ByRef dsImp As DatosImpresiones, ByVal TipoDatosEtiqueta As TiposDatosEtiquetas)
         Dim dvArticulosCajaPalets As DataView
         If SinPalet = True Then
-            Dim dvLinea As String = "NBultoGeneral='" & NBultoGeneral & "'"
-            dvArticulosCajaPalets = New DataView(Aplicacion.dsProyecto.ArticulosCajasPalet, dvLinea, "NAdjudicacion,NLote,NArticulo,NElemento,ID", DataViewRowState.CurrentRows)
+            dvArticulosCajaPalets = New DataView(Aplicacion.dsProyecto.ArticulosCajasPalet, "NBultoGeneral='" & NBultoGeneral & "'", "NAdjudicacion,NLote,NArticulo,NElemento,ID", DataViewRowState.CurrentRows)
         Else
             dvArticulosCajaPalets = New DataView(Aplicacion.dsProyecto.ArticulosCajasPalet, "NPalet='" & NPalet & "' AND NBulto='" & NBultoPalet & "'", "NAdjudicacion,NLote,NArticulo,NElemento,ID", DataViewRowState.CurrentRows)
         End If
@@ -263,8 +252,7 @@ Partial Public Class frmProyectoImpresion
         If TipoDatosEtiqueta = TiposDatosEtiquetas.DatosEtiqueta Then
             bByte = ASCIIE_Bytes(Etiq & Etiq1 & vbCr)
         Else
-            Dim CadenaEtiquetas As String = Etiq & CadenaHexaDatamatrix(Etiq1) & vbCr
-            bByte = CodigoPDF417(CadenaEtiquetas)
+            bByte = CodigoPDF417(Etiq & CadenaHexaDatamatrix(Etiq1) & vbCr)
         End If
         ' A negative pallet number is stored as 0, and the row number sets the print order.
         dsImp.Bulto.AddBultoRow(NEmpresa & " " & NomEmpresa, NumExpediente, AdjudicacionE, LoteEnv, ArticuloE & " " & NomArticuloE, Serie, TotalBultosLote, BultosLote, bByte, IIf(NPalet < 0, 0, NPalet), NBultoPalet, NumerosSerie, dsImp.Bulto.Rows.Count + 1)

@@ -58,12 +58,12 @@ Partial Public Class frmProyectoImpresion
                                         ' For letter keys, Chr of the key code is the upper-case
                                         ' letter. Shift keeps it upper case and the plain branch
                                         ' lowers it.
-                                        SendKeys.SendWait(CType(Chr(KeyCode), Char).ToString.ToUpper)
+                                        SendKeys.SendWait(Chr(KeyCode).ToString.ToUpper)
                                     Else
                                         If e.Alt Then
                                             SendKeys.SendWait(Chr(e.Alt + KeyCode))
                                         Else
-                                            SendKeys.SendWait(CType(Chr(KeyCode), Char).ToString.ToLower)
+                                            SendKeys.SendWait(Chr(KeyCode).ToString.ToLower)
                                         End If
                                     End If
                                 End If

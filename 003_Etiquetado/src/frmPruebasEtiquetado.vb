@@ -250,13 +250,9 @@ Public Class frmPruebasEtiquetado
         Imagen = New Bitmap(DataMatrix.Width, DataMatrix.Height)
         DataMatrix.DrawToBitmap(Imagen, New Rectangle(5, 5, DataMatrix.Width - 5, DataMatrix.Height - 5))
 
-        Dim s As Image = Nothing
-
-        s = CType(Imagen, Image)
-
         Dim mstream As New System.IO.MemoryStream
 
-        s.Save(mstream, System.Drawing.Imaging.ImageFormat.Jpeg)
+        Imagen.Save(mstream, System.Drawing.Imaging.ImageFormat.Jpeg)
 
         ReDim ImagenDataMatrix(mstream.Length - 1)
 
@@ -266,7 +262,7 @@ Public Class frmPruebasEtiquetado
         mstream.Read(ImagenDataMatrix, 0, Convert.ToInt32(mstream.Length))
 
 
-        D.Palet.AddPaletRow("DATOS DE EMPRESA", "1234/2008/1234", "PC GUADALINEX" & vbCrLf & "Elementos: PC, PANTALLA", "50", CInt("1"), "2000", ImagenDataMatrix, ImagenDataMatrix, ImagenDataMatrix, ImagenDataMatrix, "1/1")
+        D.Palet.AddPaletRow("DATOS DE EMPRESA", "1234/2008/1234", "PC GUADALINEX" & vbCrLf & "Elementos: PC, PANTALLA", "50", 1, "2000", ImagenDataMatrix, ImagenDataMatrix, ImagenDataMatrix, ImagenDataMatrix, "1/1")
 
         r.SetDataSource(D)
 

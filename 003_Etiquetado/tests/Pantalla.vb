@@ -11,11 +11,7 @@ Public Module Pantalla
     Private Respuestas As New Queue(Of Object)
     Private Hilo As Thread
     Private Reloj As System.Windows.Forms.Timer
-    Private Trabajo As New BlockingQueue
-
-    Private Class BlockingQueue
-        Inherits System.Collections.Concurrent.BlockingCollection(Of Action)
-    End Class
+    Private Trabajo As New System.Collections.Concurrent.BlockingCollection(Of Action)
 
     ''' <summary>Runs the code on the UI thread and rethrows what it throws.</summary>
     Public Sub EnUI(ByVal Codigo As Action)
