@@ -126,7 +126,7 @@ public class PDF417ControlTests
 		}
 	}
 
-	// The box label as frmProyectoImpresionBultos builds it, painted with frmProyectoImpresion's PdF417 settings.
+	// The box label as GenerarEtiquetaBulto builds it, painted with frmProyectoImpresion's PdF417 settings.
 	[Fact]
 	public void ProgramBoxLabelDecodesBackToTheLabel()
 	{
